@@ -155,7 +155,7 @@ Partial Public Class FormSpecTSA
             'long-term trend mit unterschiedlichen Methoden entfernen
             If RadioButton2sin.Checked Then              'Polynomanpassung
                 'Koeffizienten Polynom
-                Polyregress(order, xpoly, ResSin, koeff)
+                Num.Polyregress(order, xpoly, ResSin, koeff)
 
 
                 'Dorezog
@@ -198,7 +198,7 @@ Partial Public Class FormSpecTSA
                 ' Each trackbar step multiplies the smoothing factor by e: a value of 0 gives 1,
                 ' and 3 gives about 20.1.
                 u = Exp(TrackBar2.Value)
-                SmoothingSpline(xpoly, ResSin, weights, u, xpoly, ySinRes)
+                Num.SmoothingSpline(xpoly, ResSin, weights, u, xpoly, ySinRes)
 
                 For i As Integer = 0 To L
                     RVRedSin(i) = RVSin(i) - ySinRes(i)
@@ -206,7 +206,7 @@ Partial Public Class FormSpecTSA
 
                 For i As Integer = 0 To 1000
                     xSinRes(i) = ((JD(L) - JD(0)) / 1000) * i
-                    SmoothingSpline(xpoly, ResSin, weights, u, xSinRes, ySinRes)
+                    Num.SmoothingSpline(xpoly, ResSin, weights, u, xSinRes, ySinRes)
                     ySinRes(i) = koeff(0) + ySinRes(i)
                 Next
             End If
@@ -288,7 +288,7 @@ Partial Public Class FormSpecTSA
             Dim res As Double
 
             'LM
-            res = LM("Sinus", x, RVRedSin, param)
+            Num.LM("Sinus", x, RVRedSin, param)
 
             'berichtigte Parameter
             '-----------------------------------
@@ -303,7 +303,7 @@ Partial Public Class FormSpecTSA
                 ResSin(i) = RVRedSin(i) - yRMS(i)   'Residuen Fit
             Next
             'y-Werte berechnen und RMS
-            TxtSinusRMS.Text = Round(RMS(RVRedSin, yRMS), 5)        'RMS
+            TxtSinusRMS.Text = Round(Stat.RMS(RVRedSin, yRMS), 5)        'RMS
 
 
             'irrelevantes
@@ -318,7 +318,7 @@ Partial Public Class FormSpecTSA
 
             'ausgeben
             '----------------------------------
-            txtSinusAmplitude.Text = Betrag(Round(param(1), 5))
+            txtSinusAmplitude.Text = Mat.Betrag(Round(param(1), 5))
             txtSinusPeriod.Text = Round(param(0), 7)
             txtSinusT0.Text = Round(param(2) + JD(0), 5)
             txtSinusGamma.Text = Round(param(3), 5)
@@ -351,7 +351,7 @@ Partial Public Class FormSpecTSA
 
             'Phasenfunktion
             '----------------------------------
-            Phase(param(0), JD, RVSin, ph)
+            Astro.Phase(param(0), JD, RVSin, ph)
 
             For i As Integer = 0 To L                   'Phasendiagramm arrayvariable
                 PhSin(0, i) = ph(0, i)
@@ -411,7 +411,7 @@ Partial Public Class FormSpecTSA
             'long-term trend mit unterschiedlichen Methoden entfernen
             If RadioButtonKepPoly.Checked Then              'Polynomanpassung
                 'Koeffizienten Polynom
-                Polyregress(order, xpoly, ResKep, koeff)
+                Num.Polyregress(order, xpoly, ResKep, koeff)
 
 
                 'Dorezog
@@ -444,7 +444,7 @@ Partial Public Class FormSpecTSA
                 Next
 
                 u = Exp(TrackBar3.Value)
-                SmoothingSpline(xpoly, ResKep, weights, u, xpoly, yKepRes)
+                Num.SmoothingSpline(xpoly, ResKep, weights, u, xpoly, yKepRes)
 
                 For i As Integer = 0 To L
                     RVRedKep(i) = RVKep(i) - yKepRes(i)
@@ -452,7 +452,7 @@ Partial Public Class FormSpecTSA
 
                 For i As Integer = 0 To 1000
                     xKepRes(i) = ((JD(L) - JD(0)) / 1000) * i
-                    SmoothingSpline(xpoly, ResKep, weights, u, xKepRes, yKepRes)
+                    Num.SmoothingSpline(xpoly, ResKep, weights, u, xKepRes, yKepRes)
                     yKepRes(i) = koeff(0) + yKepRes(i)
                 Next
             End If
@@ -520,7 +520,7 @@ Partial Public Class FormSpecTSA
             param(2) = txtKeplerExcentrizität.Text
             ' The omega text is in degrees. param(3) is kept in radians and converted back with
             ' 180/π when written out.
-            param(3) = Rad(txtKeplerOmega.Text)
+            param(3) = Mat.Rad(txtKeplerOmega.Text)
             param(4) = (txtKeplerT0.Text)
             param(5) = txtKeplerGamma.Text
 
@@ -536,7 +536,7 @@ Partial Public Class FormSpecTSA
             Dim res As Double
 
             'LM
-            res = LM("Kepler", JD, RVRedKep, param)
+            Num.LM("Kepler", JD, RVRedKep, param)
 
             'berichtigte Parameter
             '-----------------------------------
@@ -558,7 +558,7 @@ Partial Public Class FormSpecTSA
                 y(i) = param(1) * (Cos(f + param(3)) + param(2) * Cos(param(3))) + param(5)              'RV-Kurve, analog zum Sinusmodell, nur mit um f erweitertem Argument
                 ResKep(i) = RVRedKep(i) - y(i)                                                             'Residuen Fit
             Next
-            TxtRMS.Text = Round(RMS(RVRedKep, y), 5)        'RMS
+            TxtRMS.Text = Round(Stat.RMS(RVRedKep, y), 5)        'RMS
 
 
 
@@ -617,7 +617,7 @@ Partial Public Class FormSpecTSA
             End If
             'Phasenfunktion
             '----------------------------------
-            Phase(param(0), JD, RVKep, ph)
+            Astro.Phase(param(0), JD, RVKep, ph)
             For i As Integer = 0 To L                   'Phasendiagramm arrayvariable
                 PhKep(0, i) = ph(0, i)
                 PhKep(1, i) = ph(1, i)
