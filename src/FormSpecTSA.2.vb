@@ -167,8 +167,8 @@ Partial Public Class FormSpecTSA
 
         'Überschreiben des RichtTextBox Felds löschen
         FormMonotonie.RichBoxJD.Clear()
-        For s = 0 To nD - 1
-            FormMonotonie.RichBoxJD.Text &= JD(s) & "; " & RV(s) & vbCr
+        For s = 0 To nD
+            FormMonotonie.RichBoxJD.Text &= JD(s) & "; " & RV(s) & vbLf
         Next s
 
         k = 0
@@ -179,12 +179,13 @@ Partial Public Class FormSpecTSA
                 ReDim Preserve Fehlstelle(k)
                 Fehlstelle(k) = m
                 ' The box has one row per point in data order, so row m is point m, the earlier of
-                ' the two times out of order.
+                ' the two times out of order. The window is shown first: Mono's RichTextBox draws a
+                ' colour only when it is set on a box that is already shown.
+                FormMonotonie.Show()
                 FormMonotonie.RichBoxJD.Select(FormMonotonie.RichBoxJD.GetFirstCharIndexFromLine(m), FormMonotonie.RichBoxJD.Lines(m).Length)
                 FormMonotonie.RichBoxJD.SelectionColor = Color.Red
                 FormMonotonie.RichBoxJD.Select(0, 0)
 
-                FormMonotonie.Show()
                 k = k + 1
                 ismonoton = False
             End If
