@@ -337,24 +337,26 @@ Partial Public Class FormSpecTSA
     Private Sub PDM()
 
         Try
-            Me.Cursor = Cursors.WaitCursor
+            Invoke(Sub()
+                Me.Cursor = Cursors.WaitCursor
 
-            txtSinusFehlerPeriod.Text = " "
-            txtSinusFehlerAmplitude.Text = " "
-            txtSinusFehlerT0.Text = " "
-            txtSinusFehlerGamma.Text = " "
+                txtSinusFehlerPeriod.Text = " "
+                txtSinusFehlerAmplitude.Text = " "
+                txtSinusFehlerT0.Text = " "
+                txtSinusFehlerGamma.Text = " "
 
-            txtBinaryFehlerPeriod.Text = " "
-            txtBinaryFehlerAmplitude.Text = " "
-            txtBinaryFehlerE.Text = " "
-            txtBinaryFehlerOmega.Text = " "
-            txtBinaryFehlerT0.Text = " "
-            txtBinaryFehlerGamma.Text = " "
+                txtBinaryFehlerPeriod.Text = " "
+                txtBinaryFehlerAmplitude.Text = " "
+                txtBinaryFehlerE.Text = " "
+                txtBinaryFehlerOmega.Text = " "
+                txtBinaryFehlerT0.Text = " "
+                txtBinaryFehlerGamma.Text = " "
+            End Sub)
 
 
             Dim i, k, PhaseNumber, Peaks, NumberBins, NumberCovers, NumberTotalBins, L1, z1 As Integer
             Dim TIntervallMin, TIntervallMax, Tschritt, BinSchritt, CoverSchritt, Pd As Double
-            TabControl2.SelectedIndex = 1
+            Invoke(Sub() TabControl2.SelectedIndex = 1)
 
             'PDM parameter
             Dim Rang(1), TIntervall(1) As Double
@@ -382,8 +384,8 @@ Partial Public Class FormSpecTSA
 
             VarianzRV = Stat.Varianz(RV)
 
-            ToolStripProgressBar1.Step = 1
-            ToolStripProgressBar1.Maximum = nPer
+            Invoke(Sub() ToolStripProgressBar1.Step = 1)
+            Invoke(Sub() ToolStripProgressBar1.Maximum = nPer)
 
             ' RadioButton1 selects the original velocities and RadioButton2 the detrended ones.
             If RadioButton1.Checked Then
@@ -391,7 +393,7 @@ Partial Public Class FormSpecTSA
             ElseIf RadioButton2.Checked And Not RadioButtonNoTrend.Checked Then
                 VarianzT = RVT
             ElseIf RadioButton2.Checked And RadioButtonNoTrend.Checked Then
-                MessageBox.Show("no long-term removed data") : Exit Sub
+                Invoke(Sub() MessageBox.Show("no long-term removed data")) : Exit Sub
             End If
 
             For i = 0 To nPer
@@ -468,7 +470,7 @@ Partial Public Class FormSpecTSA
                 Varianz = StreuU / PdS
                 yfk(i) = Varianz / VarianzRV
                 xfk(i) = i * Tschritt + Tmin
-                ToolStripProgressBar1.PerformStep()
+                BeginInvoke(Sub() ToolStripProgressBar1.PerformStep())
             Next i
 
             ' The plot below reads row 0 of fk as the trial period and row 1 as theta.
@@ -480,43 +482,45 @@ Partial Public Class FormSpecTSA
                 If yfk(i) < SearchMin Then SearchMin = yfk(i) : TIntervallMin = i * Tschritt + Tmin
             Next i
 
-            txtPDMPeriod.Text = Math.Round(TIntervallMin, 8)
-            ToolStripProgressBar1.Value = 0
+            Invoke(Sub()
+                txtPDMPeriod.Text = Math.Round(TIntervallMin, 8)
+                ToolStripProgressBar1.Value = 0
 
-            Dim Ph1(2, L) As Double
-            Astro.Phase(TIntervallMin, JD, VarianzT, Ph1)
-            'Herbeiholen der Phaseninformation und Verdoppeln der Phase
-            For PhaseNumber = 0 To L
-                PhaseDaten(0, PhaseNumber) = Ph1(0, PhaseNumber)
-                PhaseDaten(1, PhaseNumber) = Ph1(1, PhaseNumber)
-                PhaseDaten(0, PhaseNumber + L) = Ph1(0, PhaseNumber) + 1
-                PhaseDaten(1, PhaseNumber + L) = Ph1(1, PhaseNumber)
-            Next PhaseNumber
-            txtSinusPeriod.Text = Math.Round(TIntervallMin, 5)
-            txtKeplerPeriode.Text = Math.Round(TIntervallMin, 5)
+                Dim Ph1(2, L) As Double
+                Astro.Phase(TIntervallMin, JD, VarianzT, Ph1)
+                'Herbeiholen der Phaseninformation und Verdoppeln der Phase
+                For PhaseNumber = 0 To L
+                    PhaseDaten(0, PhaseNumber) = Ph1(0, PhaseNumber)
+                    PhaseDaten(1, PhaseNumber) = Ph1(1, PhaseNumber)
+                    PhaseDaten(0, PhaseNumber + L) = Ph1(0, PhaseNumber) + 1
+                    PhaseDaten(1, PhaseNumber + L) = Ph1(1, PhaseNumber)
+                Next PhaseNumber
+                txtSinusPeriod.Text = Math.Round(TIntervallMin, 5)
+                txtKeplerPeriode.Text = Math.Round(TIntervallMin, 5)
 
-            ChartPDM.Hide()
-            Dim ii As Integer
+                ChartPDM.Hide()
+                Dim ii As Integer
 
-            ChartPDM.Series("Series1").Points.Clear()
-            For ii = 0 To 2 * L
-                ChartPDM.Series("Series1").Points.AddXY(PhaseDaten(0, ii), PhaseDaten(1, ii))
-            Next ii
+                ChartPDM.Series("Series1").Points.Clear()
+                For ii = 0 To 2 * L
+                    ChartPDM.Series("Series1").Points.AddXY(PhaseDaten(0, ii), PhaseDaten(1, ii))
+                Next ii
 
-            ChartPDM.Show()
-            ChartPDM.Hide()
+                ChartPDM.Show()
+                ChartPDM.Hide()
 
-            ChartPDM.Series("Series2").Points.Clear()
+                ChartPDM.Series("Series2").Points.Clear()
 
-            For i = 0 To nPer
-                ChartPDM.Series("Series2").Points.AddXY(fk(0, i), fk(1, i))
-            Next i
+                For i = 0 To nPer
+                    ChartPDM.Series("Series2").Points.AddXY(fk(0, i), fk(1, i))
+                Next i
 
-            ChartPDM.Show()
-            Me.Cursor = Cursors.Default
+                ChartPDM.Show()
+                Me.Cursor = Cursors.Default
+            End Sub)
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message)
+            BeginInvoke(Sub() MessageBox.Show(ex.Message))
         End Try
     End Sub
 

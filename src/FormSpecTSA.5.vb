@@ -279,7 +279,7 @@ Partial Public Class FormSpecTSA
 
     Private Sub cmdRunSinusMC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRunSinusMC.Click
         ' Each click starts a new thread that reads the text boxes and moves the progress bar
-        ' directly, relying on the cross-thread check being turned off in the load handler.
+        ' through BeginInvoke, since only the thread that made the controls may change them.
         AufgabeSinus = New Thread(AddressOf SinusFehler)
         AufgabeSinus.Start()
     End Sub
@@ -293,7 +293,7 @@ Partial Public Class FormSpecTSA
     End Sub
 
     Private Sub SinusFehler()
-        Cursor = Cursors.WaitCursor
+        Invoke(Sub() Cursor = Cursors.WaitCursor)
         Try
             Dim xdelta(L) As Double
             Dim noise As Double
@@ -320,8 +320,8 @@ Partial Public Class FormSpecTSA
                 xdelta(i) = JD(i) - JD(0)
             Next
 
-            ToolStripProgressBar1.Step = 1
-            ToolStripProgressBar1.Maximum = iend
+            Invoke(Sub() ToolStripProgressBar1.Step = 1)
+            Invoke(Sub() ToolStripProgressBar1.Maximum = iend)
 
             ' Runs iend + 1 passes, matching the arrays sized (iend).
             For j As Integer = 0 To iend    'Anzahl der Schleifendurchläufe
@@ -351,19 +351,21 @@ Partial Public Class FormSpecTSA
                 UT0(j) = TP(2)
                 UGamma(j) = TP(3)
 
-                ToolStripProgressBar1.PerformStep()
+                BeginInvoke(Sub() ToolStripProgressBar1.PerformStep())
 
             Next
 
             ' Each parameter's error is the standard deviation of its iend + 1 simulated fits.
-            txtSinusFehlerPeriod.Text = Math.Round(Stat.Standabw(UPeriod), 6)
-            txtSinusFehlerAmplitude.Text = Math.Round(Stat.Standabw(UAmp), 6)
-            txtSinusFehlerT0.Text = Math.Round(Stat.Standabw(UT0), 6)
-            txtSinusFehlerGamma.Text = Math.Round(Stat.Standabw(UGamma), 6)
-            ToolStripProgressBar1.Value = 0
+            Invoke(Sub()
+                txtSinusFehlerPeriod.Text = Math.Round(Stat.Standabw(UPeriod), 6)
+                txtSinusFehlerAmplitude.Text = Math.Round(Stat.Standabw(UAmp), 6)
+                txtSinusFehlerT0.Text = Math.Round(Stat.Standabw(UT0), 6)
+                txtSinusFehlerGamma.Text = Math.Round(Stat.Standabw(UGamma), 6)
+                ToolStripProgressBar1.Value = 0
+            End Sub)
         Catch
         End Try
-        Cursor = Cursors.Default
+        Invoke(Sub() Cursor = Cursors.Default)
     End Sub
 
     Private Sub cmdRunBinaryMC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRunBinaryMC.Click
@@ -378,7 +380,7 @@ Partial Public Class FormSpecTSA
     End Sub
 
     Private Sub BinaryFehler()
-        Cursor = Cursors.WaitCursor
+        Invoke(Sub() Cursor = Cursors.WaitCursor)
         Try
             Dim noise As Double
             Dim ySim(L) As Double
@@ -399,8 +401,8 @@ Partial Public Class FormSpecTSA
             ' All six arrays hold iend + 1 results, one per pass.
             Dim UPeriod(iend), UAmp(iend), UExcen(iend), UOmega(iend), UT0(iend), UGamma(iend) As Double
 
-            ToolStripProgressBar1.Step = 1
-            ToolStripProgressBar1.Maximum = iend
+            Invoke(Sub() ToolStripProgressBar1.Step = 1)
+            Invoke(Sub() ToolStripProgressBar1.Maximum = iend)
             y = y 'Durchgangsvariable
 
             Dim TPsim(5, iend) As Double
@@ -425,24 +427,26 @@ Partial Public Class FormSpecTSA
                 UT0(j) = TP(4)
                 UGamma(j) = TP(5)
 
-                ToolStripProgressBar1.PerformStep()
+                BeginInvoke(Sub() ToolStripProgressBar1.PerformStep())
 
             Next
             'Ermittlung der Fehler/Standardabweichung
 
-            txtBinaryFehlerPeriod.Text = Math.Round(Stat.Standabw(UPeriod), 6)
-            txtBinaryFehlerAmplitude.Text = Math.Round(Stat.Standabw(UAmp), 6)
-            txtBinaryFehlerE.Text = Math.Round(Stat.Standabw(UExcen), 6)
-            ' Omega was fitted in radians and is reported in degrees; a spread of 0.01 rad shows
-            ' as 0.572958.
-            txtBinaryFehlerOmega.Text = Math.Round(Stat.Standabw(UOmega) * 180 / Math.PI, 6)
-            txtBinaryFehlerT0.Text = Math.Round(Stat.Standabw(UT0), 6)
-            txtBinaryFehlerGamma.Text = Math.Round(Stat.Standabw(UGamma), 6)
-            ToolStripProgressBar1.Value = 0
+            Invoke(Sub()
+                txtBinaryFehlerPeriod.Text = Math.Round(Stat.Standabw(UPeriod), 6)
+                txtBinaryFehlerAmplitude.Text = Math.Round(Stat.Standabw(UAmp), 6)
+                txtBinaryFehlerE.Text = Math.Round(Stat.Standabw(UExcen), 6)
+                ' Omega was fitted in radians and is reported in degrees; a spread of 0.01 rad shows
+                ' as 0.572958.
+                txtBinaryFehlerOmega.Text = Math.Round(Stat.Standabw(UOmega) * 180 / Math.PI, 6)
+                txtBinaryFehlerT0.Text = Math.Round(Stat.Standabw(UT0), 6)
+                txtBinaryFehlerGamma.Text = Math.Round(Stat.Standabw(UGamma), 6)
+                ToolStripProgressBar1.Value = 0
+            End Sub)
 
         Catch
         End Try
-        Cursor = Cursors.Default
+        Invoke(Sub() Cursor = Cursors.Default)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
