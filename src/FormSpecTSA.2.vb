@@ -470,7 +470,7 @@ Partial Public Class FormSpecTSA
                 Varianz = StreuU / PdS
                 yfk(i) = Varianz / VarianzRV
                 xfk(i) = i * Tschritt + Tmin
-                BeginInvoke(Sub() ToolStripProgressBar1.PerformStep())
+                Invoke(Sub() ToolStripProgressBar1.PerformStep())
             Next i
 
             ' The plot below reads row 0 of fk as the trial period and row 1 as theta.

@@ -279,7 +279,7 @@ Partial Public Class FormSpecTSA
 
     Private Sub cmdRunSinusMC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRunSinusMC.Click
         ' Each click starts a new thread that reads the text boxes and moves the progress bar
-        ' through BeginInvoke, since only the thread that made the controls may change them.
+        ' through Invoke, since only the thread that made the controls may change them.
         AufgabeSinus = New Thread(AddressOf SinusFehler)
         AufgabeSinus.Start()
     End Sub
@@ -351,7 +351,7 @@ Partial Public Class FormSpecTSA
                 UT0(j) = TP(2)
                 UGamma(j) = TP(3)
 
-                BeginInvoke(Sub() ToolStripProgressBar1.PerformStep())
+                Invoke(Sub() ToolStripProgressBar1.PerformStep())
 
             Next
 
@@ -427,7 +427,7 @@ Partial Public Class FormSpecTSA
                 UT0(j) = TP(4)
                 UGamma(j) = TP(5)
 
-                BeginInvoke(Sub() ToolStripProgressBar1.PerformStep())
+                Invoke(Sub() ToolStripProgressBar1.PerformStep())
 
             Next
             'Ermittlung der Fehler/Standardabweichung
