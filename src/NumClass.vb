@@ -621,7 +621,7 @@ Public Class NumClass
 
                     dYda(0) = dYda(0) / alpha(0, 0)
 
-                    For i = 0 To n
+                    For i = 1 To n
                         tmp2 = dYda(i)
                         For l = 0 To i - 1
                             tmp2 = tmp2 - alpha(i, l) * dYda(l)
