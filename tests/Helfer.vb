@@ -61,9 +61,14 @@ Friend Module Helfer
         Do Until bedingung()
             If Date.Now > ende Then Throw New TimeoutException()
             Application.DoEvents()
-            Threading.Thread.Sleep(10)
         Loop
         Application.DoEvents()
+    End Sub
+
+    ''' <summary>Pumps the message loop for the given time.</summary>
+    Public Sub Pause(sekunden As Double)
+        Dim ende As Date = Date.Now.AddSeconds(sekunden)
+        Warten(Function() Date.Now > ende)
     End Sub
 
     Public Function Punkte(chart As DataVisualization.Charting.Chart, serie As String) As DataVisualization.Charting.DataPointCollection
@@ -102,3 +107,18 @@ Friend Module Helfer
         Next
     End Function
 End Module
+
+''' <summary>
+''' All tests that open windows share one collection, so they run one after another on one thread;
+''' at the end the windows are disposed there, before the runner unloads.
+''' </summary>
+<CollectionDefinition("Fenster")>
+Public Class Fenster
+    Implements ICollectionFixture(Of Fenster), IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+    End Sub
+End Class

@@ -1,4 +1,5 @@
 ''' <summary>One test a job of the program, run as a user runs it: the buttons clicked.</summary>
+<Collection("Fenster")>
 Public Class ProgrammTests
 
     <Fact>
@@ -20,15 +21,236 @@ Public Class ProgrammTests
     Public Sub Oeffnen_FuelltZeitraumAnzahlDiagrammUndStartwerte()
         Dim f As FormSpecTSA = Oeffnen(Beispiel())
         Assert.Empty(Meldungen)
-        Assert.Equal("2456002.24974", f.txtObservationFrom.Text)
-        Assert.Equal("2456058.57531", f.txtObservationTo.Text)
-        Assert.Equal("56.32557", f.txtObervationPeriod.Text)
-        Assert.Equal("48", f.txtNumberData.Text)
-        Assert.Equal(48, Punkte(f.ChartTimeSerie, "Series1").Count)
-        Assert.Equal("28", f.txtPDMTmax.Text)
+        Assert.Equal("2456000.0789", f.txtObservationFrom.Text)
+        Assert.Equal("2456058.7455", f.txtObservationTo.Text)
+        Assert.Equal("58.6666", f.txtObervationPeriod.Text)
+        Assert.Equal("60", f.txtNumberData.Text)
+        Assert.Equal(60, Punkte(f.ChartTimeSerie, "Series1").Count)
+        Assert.Equal("29", f.txtPDMTmax.Text)
         Assert.Equal("1", f.txtSinusPeriod.Text)
         Assert.Equal(f.txtObservationFrom.Text, f.txtSinusT0.Text)
         Assert.Equal(f.txtSinusAmplitude.Text, f.txtKeplerAmplitude.Text)
         Assert.Equal(f.txtSinusGamma.Text, f.txtKeplerGamma.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Zeitordnung_ZeigtFehlstelleRotSpeichertKorrigiertUndSchliesst()
+        Dim zeilen As List(Of String) = File.ReadAllLines(Beispiel()).Take(20).ToList()
+        zeilen.Reverse(7, 2)
+        Oeffnen(NeueDatei(String.Join(vbLf, zeilen)))
+        Dim fenster As FormMonotonie = Formulare().FormMonotonie
+        Assert.True(fenster.Visible)
+        Dim box As RichTextBox = fenster.RichBoxJD
+        Assert.Equal(20, box.Lines.Count(Function(z) z <> ""))
+        For zeile As Integer = 6 To 8
+            box.Select(box.GetFirstCharIndexFromLine(zeile), 3)
+            Assert.Equal(zeile = 7, box.SelectionColor = Color.Red)
+        Next
+        Dim korrigiert As String = NeueDatei()
+        Klick(fenster.cmdSaveAs, korrigiert)
+        Assert.False(fenster.Visible)
+        Assert.Equal(20, File.ReadAllLines(korrigiert).Count(Function(z) z <> ""))
+
+        Dim f As FormSpecTSA = Oeffnen(korrigiert)
+        Assert.Equal("20", f.txtNumberData.Text)
+        fenster = Formulare().FormMonotonie
+        Klick(fenster.cmdCancel)
+        Assert.False(fenster.Visible)
+
+        Oeffnen(Beispiel())
+        Assert.False(Formulare().FormMonotonie.Visible)
+        Assert.Equal(60, Punkte(f.ChartTimeSerie, "Series1").Count)
+    End Sub
+
+    <Fact>
+    Public Sub Bereich_BehaeltPunkteVonBisUndResetBringtAlle()
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        Dim jd As Double() = File.ReadAllLines(Beispiel()).Select(Function(z) Double.Parse(z.Split(" "c)(0), Globalization.CultureInfo.InvariantCulture)).ToArray()
+        f.txtRangefrom.Text = Convert.ToString(jd(10))
+        f.txtRangeto.Text = Convert.ToString(jd(30))
+        Klick(f.cmdRange)
+        Assert.Equal("20", f.txtNumberData.Text)
+        Assert.Equal(20, Punkte(f.ChartTimeSerie, "Series1").Count)
+        Assert.Equal(jd(10), Punkte(f.ChartTimeSerie, "Series1")(0).XValue)
+        Assert.Equal(jd(29), Punkte(f.ChartTimeSerie, "Series1")(19).XValue)
+        Klick(f.cmdReset)
+        Assert.Equal("60", f.txtNumberData.Text)
+        Assert.Equal(60, Punkte(f.ChartTimeSerie, "Series1").Count)
+    End Sub
+
+    <Fact>
+    Public Sub Trend_PolynomSplineOderKeinerUndSpeichern()
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.txtOrder.Text = "1"
+        f.RadioButtonPolynom.Checked = True
+        Klick(f.cmdTrend)
+        Assert.Empty(Meldungen)
+        Assert.Equal(1001, Punkte(f.ChartTimeSerie, "Series2").Count)
+        Dim rest As DataVisualization.Charting.DataPointCollection = Punkte(f.ChartTimeSerie, "Series3")
+        Assert.Equal(60, rest.Count)
+        ' A fitted straight line leaves residuals with zero sum.
+        Assert.Equal(0, rest.Sum(Function(p) p.YValues(0)), 6)
+        Dim ziel As String = NeueDatei()
+        Klick(f.Button1, ziel)
+        Dim gespeichert As String() = File.ReadAllLines(ziel)
+        Assert.Equal(60, gespeichert.Length)
+        Assert.Equal(rest(5).XValue & " " & rest(5).YValues(0), gespeichert(5))
+
+        f.RadioButtonSpline.Checked = True
+        Klick(f.cmdTrend)
+        Assert.Equal(1001, Punkte(f.ChartTimeSerie, "Series2").Count)
+        Assert.Equal(60, Punkte(f.ChartTimeSerie, "Series3").Count)
+        Assert.All(Punkte(f.ChartTimeSerie, "Series3"), Sub(p) Assert.False(Double.IsNaN(p.YValues(0))))
+
+        f.RadioButtonNoTrend.Checked = True
+        Klick(f.cmdTrend)
+        Assert.Empty(Punkte(f.ChartTimeSerie, "Series2"))
+        Assert.Empty(Punkte(f.ChartTimeSerie, "Series3"))
+    End Sub
+
+    <Fact>
+    Public Sub Titel_SetztDieYAchseAllerDiagramme()
+        Dim f As FormSpecTSA = Haupt()
+        f.TimeserieToolStripMenuItem.PerformClick()
+        f.txtYaxis.Text = "Flux"
+        Klick(f.cmdTitle)
+        f.txtYaxis.Text = "RV [km/s]"
+        For Each chart As DataVisualization.Charting.Chart In {f.ChartTimeSerie, f.ChartPDM, f.ChartSinusfit, f.ChartBinary}
+            Assert.Equal("Flux", chart.ChartAreas("ChartArea1").AxisY.Title)
+        Next
+        Assert.Equal("O - C  Flux", f.ChartSinusfit.ChartAreas("ChartArea3").AxisY.Title)
+        Assert.Equal("O - C  Flux", f.ChartBinary.ChartAreas("ChartArea3").AxisY.Title)
+        Klick(f.cmdTitle)
+    End Sub
+
+    <Fact>
+    Public Sub PDM_FindetPeriodeUndStopBeendetLauf()
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.PeriodToolStripMenuItem.PerformClick()
+        f.RadioButton1.Checked = True
+        f.txtDeltaT.Text = "0.0001"
+        Klick(f.cmdRunPDM)
+        Warten(Function() f.ToolStripProgressBar1.Value > 100)
+        Klick(f.cmdStopPDM)
+        Pause(0.5)
+        Dim stand As Integer = f.ToolStripProgressBar1.Value
+        Pause(1)
+        Assert.InRange(stand, 0, 1)
+        Assert.Equal(stand, f.ToolStripProgressBar1.Value)
+        Assert.Equal(" ", f.txtPDMPeriod.Text)
+
+        f.txtDeltaT.Text = "0.01"
+        Klick(f.cmdRunPDM)
+        Warten(Function() f.txtPDMPeriod.Text <> " ")
+        Assert.InRange(Zahl(f.txtPDMPeriod), 5.25, 5.35)
+        Assert.Equal(f.txtPDMPeriod.Text, f.txtSinusPeriod.Text)
+        Assert.Equal(2801, Punkte(f.ChartPDM, "Series2").Count)
+        Assert.Equal(119, Punkte(f.ChartPDM, "Series1").Count)
+    End Sub
+
+    <Fact>
+    Public Sub PDM_SpeichernUndDiagrammfenster()
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.PeriodToolStripMenuItem.PerformClick()
+        f.RadioButton1.Checked = True
+        f.txtDeltaT.Text = "0.1"
+        Klick(f.cmdRunPDM)
+        Warten(Function() f.txtPDMPeriod.Text <> " ")
+        Dim theta As String = NeueDatei()
+        Klick(f.cmdSavePDMChart, theta)
+        Assert.Equal(281, File.ReadAllLines(theta).Length)
+        Dim phase As String = NeueDatei()
+        Klick(f.cmdSavePDMPhase, phase)
+        Assert.Equal(60, File.ReadAllLines(phase).Length)
+
+        f.RadioButtonPDMFunk.Checked = True
+        Klick(f.cmdOpenPDMChart)
+        Dim fenster As FormChartPDM = Formulare().FormChartPDM
+        Assert.True(fenster.Visible)
+        Assert.Equal(281, Punkte(fenster.ChartGrafik, "Series1").Count)
+        Assert.Equal("Theta", fenster.txtyaxis.Text)
+        fenster.txtxaxis.Text = "Period [d]"
+        Klick(fenster.cmdAxis)
+        Assert.Equal("Period [d]", fenster.ChartGrafik.ChartAreas("ChartArea1").AxisX.Title)
+        f.RadioButtonPDMPhase.Checked = True
+        Klick(f.cmdOpenPDMChart)
+        Assert.Equal(119, Punkte(fenster.ChartGrafik, "Series1").Count)
+        Assert.Equal("Phase", fenster.txtxaxis.Text)
+        Dim bild As String = NeueDatei()
+        Klick(fenster.Button1, bild)
+        Using gespeichert As New Bitmap(bild)
+            Assert.Equal(fenster.ChartGrafik.Size, gespeichert.Size)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Sinusfit_FindetPeriodeAmplitudeUndSpeichert()
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.RadioButtonPolynom.Checked = True
+        f.txtOrder.Text = "1"
+        Klick(f.cmdTrend)
+        f.SinusfitToolStripMenuItem.PerformClick()
+        f.RadioButtonSinusOhne.Checked = True
+        f.txtSinusPeriod.Text = "5.3"
+        Klick(f.cmdSinusfit)
+        Assert.Empty(Meldungen)
+        Assert.InRange(Zahl(f.txtSinusPeriod), 5.25, 5.35)
+        Assert.InRange(Zahl(f.txtSinusAmplitude), 19, 21)
+        Assert.InRange(Zahl(f.TxtSinusRMS), 0.3, 1.2)
+        For Each serie As String In {"Series1", "Series4"}
+            Assert.Equal(60, Punkte(f.ChartSinusfit, serie).Count)
+        Next
+        Assert.Equal(1001, Punkte(f.ChartSinusfit, "Series2").Count)
+        Assert.Equal(119, Punkte(f.ChartSinusfit, "Series3").Count)
+        Assert.Equal(501, Punkte(f.ChartSinusfit, "Series6").Count)
+        f.RBSinus2.Checked = True
+        Dim ziel As String = NeueDatei()
+        Klick(f.cmdSaveSinusData, ziel)
+        Dim residuen As DataVisualization.Charting.DataPointCollection = Punkte(f.ChartSinusfit, "Series4")
+        Assert.Equal(residuen.Select(Function(p) p.XValue & " " & p.YValues(0)), File.ReadAllLines(ziel))
+    End Sub
+
+    <Fact>
+    Public Sub SinusTrend_RestTrendEntferntUndNeuerFitKleineresRMS()
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.SinusfitToolStripMenuItem.PerformClick()
+        f.RadioButtonSinusOriginal.Checked = True
+        f.txtSinusPeriod.Text = "5.3"
+        Klick(f.cmdSinusfit)
+        Dim vorher As Double = Zahl(f.TxtSinusRMS)
+        f.RadioButton2sin.Checked = True
+        f.txtOrderSin.Text = "1"
+        Klick(f.Button8)
+        Assert.Equal(1001, Punkte(f.ChartSinusfit, "Series5").Count)
+        Assert.Equal(60, Punkte(f.ChartSinusfit, "Series1").Count)
+        Klick(f.Button5)
+        Assert.Empty(Meldungen)
+        Assert.InRange(Zahl(f.TxtSinusRMS), 0.3, vorher / 2)
+        Assert.InRange(Zahl(f.txtSinusPeriod), 5.25, 5.35)
+    End Sub
+
+    <Fact>
+    Public Sub SinusMonteCarlo_FuelltFehlerUndStopBeendet()
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.SinusfitToolStripMenuItem.PerformClick()
+        f.txtSinusPeriod.Text = "5.3"
+        Klick(f.cmdSinusfit)
+        f.txtSinusMCLoop.Text = "100000"
+        Klick(f.cmdRunSinusMC)
+        Warten(Function() f.ToolStripProgressBar1.Value > 5)
+        Klick(f.cmdStopSinusMC)
+        Pause(0.5)
+        Dim stand As Integer = f.ToolStripProgressBar1.Value
+        Pause(1)
+        Assert.InRange(stand, 0, 1)
+        Assert.Equal(stand, f.ToolStripProgressBar1.Value)
+        Assert.Equal(" ", f.txtSinusFehlerPeriod.Text)
+
+        f.txtSinusMCLoop.Text = "30"
+        Klick(f.cmdRunSinusMC)
+        Warten(Function() f.txtSinusFehlerGamma.Text <> " ")
+        For Each box As TextBox In {f.txtSinusFehlerPeriod, f.txtSinusFehlerAmplitude, f.txtSinusFehlerT0, f.txtSinusFehlerGamma}
+            Assert.InRange(Zahl(box), 0.000001, 2)
+        Next
     End Sub
 End Class
