@@ -531,10 +531,10 @@ Public Class NumClass
             'Calculates gradient and Hesse Matrix
             For j = 0 To n
 
-                ' Forward-difference step of 1e-5 relative to the parameter, with a floor of 1e-5.
-                ' For example, a = 2000 gives a step of 0.02, and a = 0.3 gives 1e-5.
-                maxstep(j) = 0.00001 * a(j)
-                If maxstep(j) < 0.00001 Then maxstep(j) = 0.00001
+                ' Forward-difference step of 1e-5 for every parameter. A step relative to the
+                ' parameter would be about 25 days for a T0 given as a full Julian date, as the
+                ' Kepler fit passes it, and the fit would not move.
+                maxstep(j) = 0.00001
 
                 g(j) = 0
 
