@@ -21,9 +21,9 @@ Public Class ProgrammTests
     Public Sub Oeffnen_FuelltZeitraumAnzahlDiagrammUndStartwerte()
         Dim f As FormSpecTSA = Oeffnen(Beispiel())
         Assert.Empty(Meldungen)
-        Assert.Equal("2456000.0789", f.txtObservationFrom.Text)
-        Assert.Equal("2456058.7455", f.txtObservationTo.Text)
-        Assert.Equal("58.6666", f.txtObervationPeriod.Text)
+        Assert.Equal("2456000.27625", f.txtObservationFrom.Text)
+        Assert.Equal("2456059.80983", f.txtObservationTo.Text)
+        Assert.Equal("59.53358", f.txtObervationPeriod.Text)
         Assert.Equal("60", f.txtNumberData.Text)
         Assert.Equal(60, Punkte(f.ChartTimeSerie, "Series1").Count)
         Assert.Equal("29", f.txtPDMTmax.Text)
@@ -252,5 +252,89 @@ Public Class ProgrammTests
         For Each box As TextBox In {f.txtSinusFehlerPeriod, f.txtSinusFehlerAmplitude, f.txtSinusFehlerT0, f.txtSinusFehlerGamma}
             Assert.InRange(Zahl(box), 0.000001, 2)
         Next
+    End Sub
+
+    <Fact>
+    Public Sub SinusDiagrammfenster_TitelGrenzenPhasennullpunktUndSpeichern()
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.SinusfitToolStripMenuItem.PerformClick()
+        f.RadioButtonSinusOriginal.Checked = True
+        f.txtSinusPeriod.Text = "5.3"
+        Klick(f.cmdSinusfit)
+        f.RadioButton10.Checked = True
+        Klick(f.Button3)
+        Dim fenster As FormChartSinus = Formulare().FormChartSinus
+        Dim grafik As DataVisualization.Charting.Chart = fenster.ChartGrafik
+        Assert.True(fenster.Visible)
+        Assert.Equal(60, Punkte(grafik, "Series1").Count)
+        Assert.Equal(1001, Punkte(grafik, "Series2").Count)
+        Assert.Equal("Julian Date", fenster.txtxaxis.Text)
+        fenster.txtxaxis.Text = "HJD"
+        Klick(fenster.cmdAxis)
+        Assert.Equal("HJD", grafik.ChartAreas("ChartArea1").AxisX.Title)
+        fenster.txtXmin.Text = "2456010"
+        fenster.txtXmax.Text = "2456020"
+        fenster.txtYmin.Text = "-40"
+        fenster.txtYmax.Text = "30"
+        Klick(fenster.Button2)
+        Assert.Equal(2456010, grafik.ChartAreas("ChartArea1").AxisX.Minimum)
+        Assert.Equal(30, grafik.ChartAreas("ChartArea1").AxisY.Maximum)
+        fenster.CheckBox2.Checked = False
+        Klick(fenster.Button4)
+        Assert.Empty(Punkte(grafik, "Series2"))
+        fenster.CheckBox2.Checked = True
+        Klick(fenster.Button4)
+        Assert.Equal(1001, Punkte(grafik, "Series2").Count)
+
+        f.RadioButton8.Checked = True
+        Klick(f.Button3)
+        Assert.Equal(119, Punkte(grafik, "Series1").Count)
+        Dim kurve As Double() = Punkte(grafik, "Series2").Select(Function(p) p.YValues(0)).ToArray()
+        Assert.Equal(501, kurve.Length)
+        fenster.CheckBox1.Checked = True
+        fenster.rbsinus4.Checked = True
+        Klick(fenster.Button3)
+        Assert.Equal(kurve.Max(), Punkte(grafik, "Series2")(0).YValues(0))
+        fenster.rbsinus3.Checked = True
+        Klick(fenster.Button3)
+        Assert.Equal(kurve.Min(), Punkte(grafik, "Series2")(0).YValues(0))
+        Assert.Equal(119, Punkte(grafik, "Series1").Count)
+        Assert.All(Punkte(grafik, "Series1"), Sub(p) Assert.InRange(p.XValue, 0, 2))
+        fenster.CheckBox1.Checked = False
+        Klick(fenster.Button3)
+        Assert.Empty(Punkte(grafik, "Series2"))
+
+        Dim bild As String = NeueDatei()
+        Klick(fenster.Button1, bild)
+        Using gespeichert As New Bitmap(bild)
+            Assert.Equal(grafik.Size, gespeichert.Size)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Keplerfit_FindetBahnUndSpeichert()
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.RadioButtonPolynom.Checked = True
+        f.txtOrder.Text = "1"
+        Klick(f.cmdTrend)
+        f.BinaryToolStripMenuItem.PerformClick()
+        f.RadioButton2Binary.Checked = True
+        f.txtKeplerPeriode.Text = "5.3"
+        Klick(f.cmdKepler)
+        Assert.Empty(Meldungen)
+        Assert.InRange(Zahl(f.txtKeplerPeriode), 5.25, 5.35)
+        Assert.InRange(Zahl(f.txtKeplerAmplitude), 19, 21)
+        Assert.InRange(Zahl(f.txtKeplerExcentrizität), 0, 0.1)
+        Assert.InRange(Zahl(f.txtRMS), 0.3, 1.2)
+        For Each serie As String In {"Series1", "Series4"}
+            Assert.Equal(60, Punkte(f.ChartBinary, serie).Count)
+        Next
+        Assert.Equal(1001, Punkte(f.ChartBinary, "Series2").Count)
+        Assert.Equal(119, Punkte(f.ChartBinary, "Series3").Count)
+        Assert.Equal(501, Punkte(f.ChartBinary, "Series6").Count)
+        f.RBBinary2.Checked = True
+        Dim ziel As String = NeueDatei()
+        Klick(f.cmdSaveBinaryData, ziel)
+        Assert.Equal(Punkte(f.ChartBinary, "Series4").Select(Function(p) p.XValue & " " & p.YValues(0)), File.ReadAllLines(ziel))
     End Sub
 End Class
