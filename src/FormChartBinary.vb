@@ -147,7 +147,7 @@ Public Class FormChartBinary
                         xKep2(n) = PhKep2(0, n) - mittelwertPhkep
                     End If
                 Next
-                For m As Integer = 0 To L2 - 1
+                For m As Integer = 0 To L2
                     ChartGrafik.Series("Series1").Points.AddXY(xKep2(m), PhKep2(1, m))
                 Next
             End With
