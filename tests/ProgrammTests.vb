@@ -337,4 +337,117 @@ Public Class ProgrammTests
         Klick(f.cmdSaveBinaryData, ziel)
         Assert.Equal(Punkte(f.ChartBinary, "Series4").Select(Function(p) p.XValue & " " & p.YValues(0)), File.ReadAllLines(ziel))
     End Sub
+
+    <Fact>
+    Public Sub KeplerTrend_RestTrendEntferntUndNeuerFitKleineresRMS()
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.BinaryToolStripMenuItem.PerformClick()
+        f.RadioButton1Binary.Checked = True
+        f.txtKeplerPeriode.Text = "5.3"
+        Klick(f.cmdKepler)
+        Dim vorher As Double = Zahl(f.txtRMS)
+        f.RadioButtonKepPoly.Checked = True
+        f.txtKepOrder.Text = "1"
+        Klick(f.cmdKepTrend)
+        Assert.Equal(1001, Punkte(f.ChartBinary, "Series5").Count)
+        Assert.Equal(60, Punkte(f.ChartBinary, "Series1").Count)
+        Klick(f.cmdKepFit)
+        Assert.Empty(Meldungen)
+        Assert.InRange(Zahl(f.txtRMS), 0.3, vorher / 2)
+        Assert.InRange(Zahl(f.txtKeplerPeriode), 5.25, 5.35)
+    End Sub
+
+    <Fact>
+    Public Sub KeplerMonteCarlo_FuelltFehlerUndStopBeendet()
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.BinaryToolStripMenuItem.PerformClick()
+        f.RadioButton1Binary.Checked = True
+        f.txtKeplerPeriode.Text = "5.3"
+        Klick(f.cmdKepler)
+        f.txtBinaryMCLoop.Text = "100000"
+        Klick(f.cmdRunBinaryMC)
+        Warten(Function() f.ToolStripProgressBar1.Value > 5)
+        Klick(f.cmdStopBinaryMC)
+        Pause(0.5)
+        Dim stand As Integer = f.ToolStripProgressBar1.Value
+        Pause(1)
+        Assert.InRange(stand, 0, 1)
+        Assert.Equal(stand, f.ToolStripProgressBar1.Value)
+        Assert.Equal(" ", f.txtBinaryFehlerPeriod.Text)
+
+        f.txtBinaryMCLoop.Text = "20"
+        Klick(f.cmdRunBinaryMC)
+        Warten(Function() f.txtBinaryFehlerGamma.Text <> " ")
+        For Each box As TextBox In {f.txtBinaryFehlerPeriod, f.txtBinaryFehlerAmplitude, f.txtBinaryFehlerE, f.txtBinaryFehlerOmega, f.txtBinaryFehlerT0, f.txtBinaryFehlerGamma}
+            Assert.InRange(Zahl(box), 0.0000001, 90)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub BinaerDiagrammfenster_TitelGrenzenPhasennullpunktUndSpeichern()
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.BinaryToolStripMenuItem.PerformClick()
+        f.RadioButton1Binary.Checked = True
+        f.txtKeplerPeriode.Text = "5.3"
+        Klick(f.cmdKepler)
+        f.RadioButton5.Checked = True
+        Klick(f.Button2)
+        Dim fenster As FormChartBinary = Formulare().FormChartBinary
+        Dim grafik As DataVisualization.Charting.Chart = fenster.ChartGrafik
+        Assert.True(fenster.Visible)
+        Assert.Equal(60, Punkte(grafik, "Series1").Count)
+        Assert.Equal(1001, Punkte(grafik, "Series2").Count)
+        fenster.txtyaxis.Text = "v"
+        Klick(fenster.cmdAxis)
+        Assert.Equal("v", grafik.ChartAreas("ChartArea1").AxisY.Title)
+        fenster.txtxmin.Text = "2456010"
+        fenster.txtxmax.Text = "2456020"
+        Klick(fenster.Button2)
+        Assert.Equal(2456020, grafik.ChartAreas("ChartArea1").AxisX.Maximum)
+        fenster.CheckBox2.Checked = False
+        Klick(fenster.Button4)
+        Assert.Empty(Punkte(grafik, "Series2"))
+
+        f.RadioButton7.Checked = True
+        Klick(f.Button2)
+        Dim kurve As Double() = Punkte(grafik, "Series2").Select(Function(p) p.YValues(0)).ToArray()
+        fenster.CheckBox1.Checked = True
+        fenster.rbbinary2.Checked = True
+        Klick(fenster.Button3)
+        Assert.Equal(119, Punkte(grafik, "Series1").Count)
+        fenster.rbbinary4.Checked = True
+        Klick(fenster.Button3)
+        Assert.Equal(kurve.Max(), Punkte(grafik, "Series2")(0).YValues(0))
+        fenster.rbbinary3.Checked = True
+        Klick(fenster.Button3)
+        Assert.Equal(kurve.Min(), Punkte(grafik, "Series2")(0).YValues(0))
+
+        Dim bild As String = NeueDatei()
+        Klick(fenster.Button1, bild)
+        Using gespeichert As New Bitmap(bild)
+            Assert.Equal(grafik.Size, gespeichert.Size)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OhneTrend_LehnenPDMSinusUndKeplerBereinigteDatenAb()
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.RadioButtonNoTrend.Checked = True
+        Klick(f.cmdTrend)
+        f.PeriodToolStripMenuItem.PerformClick()
+        f.RadioButton2.Checked = True
+        Klick(f.cmdRunPDM)
+        Warten(Function() Meldungen.Count > 0)
+        Assert.Equal({"no long-term removed data"}, Meldungen)
+        f.SinusfitToolStripMenuItem.PerformClick()
+        f.RadioButtonSinusOhne.Checked = True
+        Klick(f.cmdSinusfit)
+        Assert.Equal({"no long-term removed data"}, Meldungen)
+        f.BinaryToolStripMenuItem.PerformClick()
+        f.RadioButton2Binary.Checked = True
+        Klick(f.cmdKepler)
+        Assert.Equal({"no long-term removed data"}, Meldungen)
+        f.PeriodToolStripMenuItem.PerformClick()
+        f.RadioButton1.Checked = True
+    End Sub
 End Class
