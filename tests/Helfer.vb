@@ -25,11 +25,16 @@ Friend Module Helfer
 
     ''' <summary>Clicks the button; each file dialog it opens gets the next of the file names.</summary>
     Public Sub Klick(knopf As Button, ParamArray dateien() As String)
+        Ausfuehren(AddressOf knopf.PerformClick, dateien)
+    End Sub
+
+    ''' <summary>Runs the action with the file names queued for its file dialogs.</summary>
+    Public Sub Ausfuehren(aktion As Action, ParamArray dateien() As String)
         Meldungen.Clear()
         For Each d As String In dateien
             Dateinamen.Enqueue(d)
         Next
-        knopf.PerformClick()
+        aktion()
         Application.DoEvents()
     End Sub
 

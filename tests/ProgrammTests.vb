@@ -15,6 +15,12 @@ Public Class ProgrammTests
         Meldungen.Clear()
         f.InfoToolStripMenuItem.PerformClick()
         Assert.Contains("Version 2.0", Meldungen.Single())
+        ' Started as a user starts it, My.MyApplication opens the window and keeps running.
+        Dim programm As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SpecTSA20.exe")
+        Using prozess As Process = Process.Start(New ProcessStartInfo("mono", """" & programm & """") With {.UseShellExecute = False})
+            Assert.False(prozess.WaitForExit(5000))
+            prozess.Kill()
+        End Using
     End Sub
 
     <Fact>
