@@ -54,8 +54,10 @@ Friend Module Helfer
         Return Path.Combine(ordner, "examples", "example.dat")
     End Function
 
+    Public ReadOnly Ordner As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "spectsa-" & Guid.NewGuid().ToString("N"))).FullName
+
     Public Function NeueDatei(Optional inhalt As String = Nothing) As String
-        Dim name As String = Path.Combine(Path.GetTempPath(), "spectsa-" & Guid.NewGuid().ToString("N") & ".dat")
+        Dim name As String = Path.Combine(Ordner, Guid.NewGuid().ToString("N") & ".dat")
         If inhalt IsNot Nothing Then File.WriteAllText(name, inhalt)
         Return name
     End Function
@@ -115,7 +117,7 @@ End Module
 
 ''' <summary>
 ''' All tests that open windows share one collection, so they run one after another on one thread;
-''' at the end the windows are disposed there, before the runner unloads.
+''' at the end the windows are disposed there, before the runner unloads, and the files removed.
 ''' </summary>
 <CollectionDefinition("Fenster")>
 Public Class Fenster
@@ -125,5 +127,6 @@ Public Class Fenster
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
         Next
+        Directory.Delete(Ordner, True)
     End Sub
 End Class

@@ -230,7 +230,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
                 If t.Visible AndAlso t.DockedToChartArea = a.Name Then oben += TitelZeichnen(g, t, b.Left, b.Width, oben)
             Next
             Dim zeile As Integer = Font.Height
-            Dim plot As New Rectangle(b.Left + 2 * zeile + 50, oben + zeile \ 2, b.Width - 2 * zeile - 70, b.Bottom - oben - 3 * zeile - 4)
+            Dim plot As New Rectangle(b.Left + 2 * zeile + 75, oben + zeile \ 2, b.Width - 2 * zeile - 95, b.Bottom - oben - 3 * zeile - 4)
             If plot.Width < 2 OrElse plot.Height < 2 Then Return
 
             ' Data limits of the area's series; a set axis limit replaces the automatic one.
