@@ -135,15 +135,7 @@ Public Class ProgrammTests
         f.PeriodToolStripMenuItem.PerformClick()
         f.RadioButton1.Checked = True
         f.txtDeltaT.Text = "0.0001"
-        Klick(f.cmdRunPDM)
-        Warten(Function() f.ToolStripProgressBar1.Value > 100)
-        Klick(f.cmdStopPDM)
-        Pause(0.5)
-        Dim stand As Integer = f.ToolStripProgressBar1.Value
-        Pause(1)
-        Assert.InRange(stand, 0, 1)
-        Assert.Equal(stand, f.ToolStripProgressBar1.Value)
-        Assert.Equal(" ", f.txtPDMPeriod.Text)
+        StopHaeltLaufAn(f, f.cmdRunPDM, f.cmdStopPDM, f.txtPDMPeriod)
 
         f.txtDeltaT.Text = "0.01"
         Klick(f.cmdRunPDM)
@@ -191,10 +183,7 @@ Public Class ProgrammTests
 
     <Fact>
     Public Sub Sinusfit_FindetPeriodeAmplitudeUndSpeichert()
-        Dim f As FormSpecTSA = Oeffnen(Beispiel())
-        f.RadioButtonPolynom.Checked = True
-        f.txtOrder.Text = "1"
-        Klick(f.cmdTrend)
+        Dim f As FormSpecTSA = Bereinigt()
         f.SinusfitToolStripMenuItem.PerformClick()
         f.RadioButtonSinusOhne.Checked = True
         f.txtSinusPeriod.Text = "5.3"
@@ -218,11 +207,7 @@ Public Class ProgrammTests
 
     <Fact>
     Public Sub SinusTrend_RestTrendEntferntUndNeuerFitKleineresRMS()
-        Dim f As FormSpecTSA = Oeffnen(Beispiel())
-        f.SinusfitToolStripMenuItem.PerformClick()
-        f.RadioButtonSinusOriginal.Checked = True
-        f.txtSinusPeriod.Text = "5.3"
-        Klick(f.cmdSinusfit)
+        Dim f As FormSpecTSA = SinusGefittet()
         Dim vorher As Double = Zahl(f.TxtSinusRMS)
         f.RadioButton2sin.Checked = True
         f.txtOrderSin.Text = "1"
@@ -237,20 +222,9 @@ Public Class ProgrammTests
 
     <Fact>
     Public Sub SinusMonteCarlo_FuelltFehlerUndStopBeendet()
-        Dim f As FormSpecTSA = Oeffnen(Beispiel())
-        f.SinusfitToolStripMenuItem.PerformClick()
-        f.txtSinusPeriod.Text = "5.3"
-        Klick(f.cmdSinusfit)
+        Dim f As FormSpecTSA = SinusGefittet()
         f.txtSinusMCLoop.Text = "100000"
-        Klick(f.cmdRunSinusMC)
-        Warten(Function() f.ToolStripProgressBar1.Value > 5)
-        Klick(f.cmdStopSinusMC)
-        Pause(0.5)
-        Dim stand As Integer = f.ToolStripProgressBar1.Value
-        Pause(1)
-        Assert.InRange(stand, 0, 1)
-        Assert.Equal(stand, f.ToolStripProgressBar1.Value)
-        Assert.Equal(" ", f.txtSinusFehlerPeriod.Text)
+        StopHaeltLaufAn(f, f.cmdRunSinusMC, f.cmdStopSinusMC, f.txtSinusFehlerPeriod)
 
         f.txtSinusMCLoop.Text = "30"
         Klick(f.cmdRunSinusMC)
@@ -262,11 +236,7 @@ Public Class ProgrammTests
 
     <Fact>
     Public Sub SinusDiagrammfenster_TitelGrenzenPhasennullpunktUndSpeichern()
-        Dim f As FormSpecTSA = Oeffnen(Beispiel())
-        f.SinusfitToolStripMenuItem.PerformClick()
-        f.RadioButtonSinusOriginal.Checked = True
-        f.txtSinusPeriod.Text = "5.3"
-        Klick(f.cmdSinusfit)
+        Dim f As FormSpecTSA = SinusGefittet()
         f.RadioButton10.Checked = True
         Klick(f.Button3)
         Dim fenster As FormChartSinus = Formulare().FormChartSinus
@@ -319,10 +289,7 @@ Public Class ProgrammTests
 
     <Fact>
     Public Sub Keplerfit_FindetBahnUndSpeichert()
-        Dim f As FormSpecTSA = Oeffnen(Beispiel())
-        f.RadioButtonPolynom.Checked = True
-        f.txtOrder.Text = "1"
-        Klick(f.cmdTrend)
+        Dim f As FormSpecTSA = Bereinigt()
         f.BinaryToolStripMenuItem.PerformClick()
         f.RadioButton2Binary.Checked = True
         f.txtKeplerPeriode.Text = "5.3"
@@ -346,11 +313,7 @@ Public Class ProgrammTests
 
     <Fact>
     Public Sub KeplerTrend_RestTrendEntferntUndNeuerFitKleineresRMS()
-        Dim f As FormSpecTSA = Oeffnen(Beispiel())
-        f.BinaryToolStripMenuItem.PerformClick()
-        f.RadioButton1Binary.Checked = True
-        f.txtKeplerPeriode.Text = "5.3"
-        Klick(f.cmdKepler)
+        Dim f As FormSpecTSA = KeplerGefittet()
         Dim vorher As Double = Zahl(f.txtRMS)
         f.RadioButtonKepPoly.Checked = True
         f.txtKepOrder.Text = "1"
@@ -365,21 +328,9 @@ Public Class ProgrammTests
 
     <Fact>
     Public Sub KeplerMonteCarlo_FuelltFehlerUndStopBeendet()
-        Dim f As FormSpecTSA = Oeffnen(Beispiel())
-        f.BinaryToolStripMenuItem.PerformClick()
-        f.RadioButton1Binary.Checked = True
-        f.txtKeplerPeriode.Text = "5.3"
-        Klick(f.cmdKepler)
+        Dim f As FormSpecTSA = KeplerGefittet()
         f.txtBinaryMCLoop.Text = "100000"
-        Klick(f.cmdRunBinaryMC)
-        Warten(Function() f.ToolStripProgressBar1.Value > 5)
-        Klick(f.cmdStopBinaryMC)
-        Pause(0.5)
-        Dim stand As Integer = f.ToolStripProgressBar1.Value
-        Pause(1)
-        Assert.InRange(stand, 0, 1)
-        Assert.Equal(stand, f.ToolStripProgressBar1.Value)
-        Assert.Equal(" ", f.txtBinaryFehlerPeriod.Text)
+        StopHaeltLaufAn(f, f.cmdRunBinaryMC, f.cmdStopBinaryMC, f.txtBinaryFehlerPeriod)
 
         f.txtBinaryMCLoop.Text = "20"
         Klick(f.cmdRunBinaryMC)
@@ -391,11 +342,7 @@ Public Class ProgrammTests
 
     <Fact>
     Public Sub BinaerDiagrammfenster_TitelGrenzenPhasennullpunktUndSpeichern()
-        Dim f As FormSpecTSA = Oeffnen(Beispiel())
-        f.BinaryToolStripMenuItem.PerformClick()
-        f.RadioButton1Binary.Checked = True
-        f.txtKeplerPeriode.Text = "5.3"
-        Klick(f.cmdKepler)
+        Dim f As FormSpecTSA = KeplerGefittet()
         f.RadioButton5.Checked = True
         Klick(f.Button2)
         Dim fenster As FormChartBinary = Formulare().FormChartBinary
@@ -455,5 +402,47 @@ Public Class ProgrammTests
         Assert.Equal({"no long-term removed data"}, Meldungen)
         f.PeriodToolStripMenuItem.PerformClick()
         f.RadioButton1.Checked = True
+    End Sub
+
+    ''' <summary>The example opened and its linear trend removed.</summary>
+    Private Shared Function Bereinigt() As FormSpecTSA
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.RadioButtonPolynom.Checked = True
+        f.txtOrder.Text = "1"
+        Klick(f.cmdTrend)
+        Return f
+    End Function
+
+    ''' <summary>The example opened and fitted with a sine from period 5.3 on the original data.</summary>
+    Private Shared Function SinusGefittet() As FormSpecTSA
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.SinusfitToolStripMenuItem.PerformClick()
+        f.RadioButtonSinusOriginal.Checked = True
+        f.txtSinusPeriod.Text = "5.3"
+        Klick(f.cmdSinusfit)
+        Return f
+    End Function
+
+    ''' <summary>The example opened and fitted with a Kepler orbit from period 5.3 on the original data.</summary>
+    Private Shared Function KeplerGefittet() As FormSpecTSA
+        Dim f As FormSpecTSA = Oeffnen(Beispiel())
+        f.BinaryToolStripMenuItem.PerformClick()
+        f.RadioButton1Binary.Checked = True
+        f.txtKeplerPeriode.Text = "5.3"
+        Klick(f.cmdKepler)
+        Return f
+    End Function
+
+    ''' <summary>Starts a long run, stops it, and checks that it makes no more progress and leaves no result.</summary>
+    Private Shared Sub StopHaeltLaufAn(f As FormSpecTSA, start As Button, halt As Button, ergebnis As TextBox)
+        Klick(start)
+        Warten(Function() f.ToolStripProgressBar1.Value > 5)
+        Klick(halt)
+        Pause(0.5)
+        Dim stand As Integer = f.ToolStripProgressBar1.Value
+        Pause(1)
+        Assert.InRange(stand, 0, 1)
+        Assert.Equal(stand, f.ToolStripProgressBar1.Value)
+        Assert.Equal(" ", ergebnis.Text)
     End Sub
 End Class
