@@ -131,6 +131,7 @@ Partial Public Class FormSpecTSA
     End Sub
 
     Private Sub cmdTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTitle.Click
+        textYAxis = txtYaxis.Text
         ChartTimeSerie.ChartAreas("ChartArea1").AxisY.Title = txtYaxis.Text
         ChartTimeSerie.ChartAreas("ChartArea2").AxisY.Title = txtYaxis.Text
         ChartPDM.ChartAreas("ChartArea1").AxisY.Title = txtYaxis.Text
