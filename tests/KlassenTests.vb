@@ -168,8 +168,9 @@ Public Class KlassenTests
         Assert.Equal({3, 4, 5, 6, 30, 40, 50, 60}, CType(Mat.Submatrix(reihe, 2.5, 6.5), Double(,)).Cast(Of Double)())
         Assert.All(Enumerable.Range(0, 200), Sub(i) Assert.InRange(Mat.LinRandom(1, 6), 1, 6))
         Dim gauss As Double() = Enumerable.Range(0, 20000).Select(Function(i) Mat.rnd_gauss(3, 2)).ToArray()
-        Assert.Equal(0, gauss.Average(), 1)
-        Assert.Equal(2, Stat.Standabw(gauss), 1)
+        ' A normal distribution cut at ±3σ has a spread of 0.986σ.
+        Assert.InRange(gauss.Average(), -0.1, 0.1)
+        Assert.InRange(Stat.Standabw(gauss), 1.89, 2.05)
     End Sub
 End Class
 

@@ -126,6 +126,11 @@ Public Class ProgrammTests
         Next
         Assert.Equal("O - C  Flux", f.ChartSinusfit.ChartAreas("ChartArea3").AxisY.Title)
         Assert.Equal("O - C  Flux", f.ChartBinary.ChartAreas("ChartArea3").AxisY.Title)
+        ' The residuals in the chart window take the updated title too.
+        SinusGefittet().RadioButton9.Checked = True
+        Klick(f.Button3)
+        Assert.Equal("(O - C)  Flux", Formulare().FormChartSinus.txtyaxis.Text)
+        f.TimeserieToolStripMenuItem.PerformClick()
         Klick(f.cmdTitle)
     End Sub
 
