@@ -14,12 +14,10 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
     End Enum
 
     Public Enum MarkerStyle
-        None
         Circle
     End Enum
 
     Public Enum IntervalAutoMode
-        FixedCount
         VariableCount
     End Enum
 
