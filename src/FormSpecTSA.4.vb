@@ -284,9 +284,6 @@ Partial Public Class FormSpecTSA
             'leicht berichtigte RV
             Dim yfit() As Double = RVRedSin
 
-            'return von LM
-            Dim res As Double
-
             'LM
             Num.LM("Sinus", x, RVRedSin, param)
 
@@ -531,9 +528,6 @@ Partial Public Class FormSpecTSA
             txtBinaryFehlerT0.Text = " "
             txtBinaryFehlerGamma.Text = " "
 
-
-            'return von LM
-            Dim res As Double
 
             'LM
             Num.LM("Kepler", JD, RVRedKep, param)
