@@ -531,9 +531,8 @@ Public Class NumClass
             'Calculates gradient and Hesse Matrix
             For j = 0 To n
 
-                ' Forward-difference step of 1e-5 for every parameter. A step relative to the
-                ' parameter would be about 25 days for a T0 given as a full Julian date, as the
-                ' Kepler fit passes it, and the fit would not move.
+                ' Forward-difference step of 1e-5 in every parameter. It is absolute, not relative,
+                ' since the Kepler fit passes T0 as a full Julian date of about 2.45e6.
                 maxstep(j) = 0.00001
 
                 g(j) = 0
