@@ -191,7 +191,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
         Public Sub SaveImage(imageFileName As String, format As ImageFormat)
             Using bild As New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1))
                 Using g As Graphics = Graphics.FromImage(bild)
-                    g.Clear(Color.White)
+                    g.Clear(BackColor)
                     Zeichnen(g, New Rectangle(0, 0, bild.Width, bild.Height))
                 End Using
                 bild.Save(imageFileName, format)
