@@ -101,6 +101,7 @@ Partial Public Class FormSpecTSA
             L = nD
 
             If ismonoton Then
+                ChartTimeSerie.ChartAreas("ChartArea1").AxisX.Maximum = Double.NaN
                 ChartTimeSerie.Series("Series1").Points.Clear()
                 For i = 0 To nD
                     ChartTimeSerie.Series("Series1").Points.AddXY(JD(i), RV(i))

@@ -252,6 +252,7 @@ Partial Public Class FormSpecTSA
         L = nD
 
         'Graph erstellen
+        ChartTimeSerie.ChartAreas("ChartArea1").AxisX.Maximum = Double.NaN
         ChartTimeSerie.Series("Series1").Points.Clear()
         For i As Integer = 0 To L
             ChartTimeSerie.Series("Series1").Points.AddXY(JD(i), RV(i))
