@@ -350,7 +350,7 @@ Public Class DatenClass
 
             Else
                 MessageBox.Show("Abbruch")
-
+                Exit Sub
             End If
             ' FilterIndex is 1-based and follows the filter pairs: 1 JPEG, 2 GIF, 3 TIFF, 4 BMP.
             ' The format follows the chosen entry, not the typed extension.

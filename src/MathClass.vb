@@ -64,7 +64,8 @@ Public Class MathClass
         Dim y2 As Double
         Dim x1 As Double
         Dim x2 As Double
-        Dim i As Integer
+        ' i starts before row 0, so the first loop reads element 0 too.
+        Dim i As Integer = -1
         ' Row 0 must ascend and must hold a value above maxx, because the scan stops only there.
         Do While y1 < minx
             i = i + 1

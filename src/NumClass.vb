@@ -76,19 +76,15 @@ Public Class NumClass
             d(j) = (c(j + 1) - c(j)) / (3 * h(j))
         Next
 
-        ' Stütz and the knot segments are walked together. Points below x(0) are extrapolated with
-        ' segment 0. Once i reaches n3 the walk stops, and any remaining sply entries keep their
-        ' previous values.
+        ' Stütz and the knot segments are walked together: each point takes the segment that holds
+        ' it. Points below x(0) are extrapolated with segment 0, points past x(n3) with the last.
         i = 0
-        k = 0
-        sply(k) = a(i) + b(i) * (Stütz(k) - x(i)) + c(i) * (Stütz(k) - x(i)) ^ 2 + d(i) * (Stütz(k) - x(i)) ^ 3
-        Do
-            While (Stütz(k) < x(i + 1) And k < l)
-                k = k + 1
-                sply(k) = a(i) + b(i) * (Stütz(k) - x(i)) + c(i) * (Stütz(k) - x(i)) ^ 2 + d(i) * (Stütz(k) - x(i)) ^ 3
+        For k = 0 To l
+            While (Stütz(k) > x(i + 1) And i < n3 - 1)
+                i = i + 1
             End While
-            i = i + 1
-        Loop Until (i = n3 Or k = l)
+            sply(k) = a(i) + b(i) * (Stütz(k) - x(i)) + c(i) * (Stütz(k) - x(i)) ^ 2 + d(i) * (Stütz(k) - x(i)) ^ 3
+        Next
 
 
 
@@ -163,7 +159,7 @@ Public Class NumClass
         ' Smoothed knot values are y minus lambda * sigma times a combination of neighbouring
         ' delta values. A larger sigma lets a point move further from its measurement.
         c(0) = y(0) - lambda * mu(0) * delta(1) * sigma(0)
-        c(1) = y(1) - lambda * (nu(1) * delta(1) + mu(1) * delta(2)) * sigma(0)
+        c(1) = y(1) - lambda * (nu(1) * delta(1) + mu(1) * delta(2)) * sigma(1)
 
         d(0) = delta(1) / (3 * h(0))
         b(0) = 0
@@ -181,17 +177,14 @@ Public Class NumClass
 
         c(n3) = y(n3) - lambda * mu(n3 - 1) * delta(n3 - 1) * sigma(n3)
 
+        ' Each point takes the segment that holds it, as in cspline.
         i = 0
-        k = 0
-        sply(k) = c(i) + a(i) * (Stütz(k) - x(i)) + b(i) * (Stütz(k) - x(i)) ^ 2 + d(i) * (Stütz(k) - x(i)) ^ 3
-        Do
-            While (Stütz(k) < x(i + 1) And k < l)
-                k = k + 1
-                sply(k) = c(i) + a(i) * (Stütz(k) - x(i)) + b(i) * (Stütz(k) - x(i)) ^ 2 + d(i) * (Stütz(k) - x(i)) ^ 3
+        For k = 0 To l
+            While (Stütz(k) > x(i + 1) And i < n3 - 1)
+                i = i + 1
             End While
-
-            i = i + 1
-        Loop Until (i = n3 Or k = l)
+            sply(k) = c(i) + a(i) * (Stütz(k) - x(i)) + b(i) * (Stütz(k) - x(i)) ^ 2 + d(i) * (Stütz(k) - x(i)) ^ 3
+        Next
     End Sub
     ''' <summary>
     ''' Signal and Template have row 0 = x and row 1 = y. Both are resampled onto one grid with

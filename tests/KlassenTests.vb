@@ -74,6 +74,23 @@ Public Class KlassenTests
         Dim gerade(0) As Double
         Num.Polyregress(1, x, kurve, gerade)
         Assert.All(Enumerable.Range(0, 6), Sub(i) Assert.Equal(gerade(0) + gerade(1) * x(i), g(i), 2))
+        ' Between the knots of sin x each point takes the cubic of its own interval, and stays
+        ' within 0.01 of the sine.
+        Dim knoten As Double() = {0, 0.7, 1.5, 2.0, 3.1, 4.0, 5.2, 6.0}
+        Dim sinus As Double() = knoten.Select(Function(t) Math.Sin(t)).ToArray()
+        Dim zwischen As Double() = {0.3, 1.1, 1.8, 2.5, 3.5, 4.6, 5.5}
+        Dim z(6), zg(6), gewichtet(7), durch(6) As Double
+        Num.cspline(knoten, sinus, zwischen, z)
+        Num.SmoothingSpline(knoten, sinus, {1, 1, 1, 1, 1, 1, 1, 1}, 0, zwischen, zg)
+        Assert.All(Enumerable.Range(0, 7), Sub(i) Assert.Equal(Math.Sin(zwischen(i)), z(i), 0.01))
+        Assert.All(Enumerable.Range(0, 7), Sub(i) Assert.Equal(z(i), zg(i), 9))
+        ' With unequal weights the smoothed curve is still the natural spline through its own knot
+        ' values, the second knot's with the second weight.
+        Dim w As Double() = {2, 1, 1, 0.5, 1, 3, 1, 1}
+        Num.SmoothingSpline(knoten, sinus, w, 0.05, knoten, gewichtet)
+        Num.SmoothingSpline(knoten, sinus, w, 0.05, zwischen, zg)
+        Num.cspline(knoten, gewichtet, zwischen, durch)
+        Assert.All(Enumerable.Range(0, 7), Sub(i) Assert.Equal(durch(i), zg(i), 9))
     End Sub
 
     <Fact>
@@ -166,6 +183,9 @@ Public Class KlassenTests
         Assert.Equal({0.1, 0.5, 1, 5, 10, 50}, drei.Cast(Of Double)())
         Dim reihe As Double(,) = Mat.MatrixErweitern({0, 1, 2, 3, 4, 5, 6, 7, 8, 9}, {0, 10, 20, 30, 40, 50, 60, 70, 80, 90})
         Assert.Equal({3, 4, 5, 6, 30, 40, 50, 60}, CType(Mat.Submatrix(reihe, 2.5, 6.5), Double(,)).Cast(Of Double)())
+        ' A range that starts before the first time takes the first row too.
+        Dim zeiten As Double(,) = Mat.MatrixErweitern({2456000.1, 2456001.3, 2456004.5}, {1, 2, 3})
+        Assert.Equal({2456000.1, 2456001.3, 1, 2}, CType(Mat.Submatrix(zeiten, 2456000.0, 2456002.0), Double(,)).Cast(Of Double)())
         Assert.All(Enumerable.Range(0, 200), Sub(i) Assert.InRange(Mat.LinRandom(1, 6), 1, 6))
         Dim gauss As Double() = Enumerable.Range(0, 20000).Select(Function(i) Mat.rnd_gauss(3, 2)).ToArray()
         ' A normal distribution cut at ±3σ has a spread of 0.986σ.
@@ -201,5 +221,12 @@ Public Class DatenTests
         Using gespeichert As New Bitmap(bild)
             Assert.Equal(Imaging.ImageFormat.Jpeg.Guid, gespeichert.RawFormat.Guid)
         End Using
+        ' Cancel shows "Abbruch" and saves nothing, not even a file named 0 in the working folder.
+        Dim vorher As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Ordner
+        Ausfuehren(Sub() datei.SaveChart(f.ChartTimeSerie))
+        Environment.CurrentDirectory = vorher
+        Assert.Equal({"Abbruch"}, Meldungen)
+        Assert.False(File.Exists(Path.Combine(Ordner, "0")))
     End Sub
 End Class
