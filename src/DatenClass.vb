@@ -71,6 +71,7 @@ Public Class DatenClass
             MessageBox.Show("Speichern unter: " & SaveFileDialog1.FileName)
         Else
             MessageBox.Show("Abbruch")
+            Exit Sub
         End If
 
         Dim f As IO.StreamWriter
@@ -88,7 +89,9 @@ Public Class DatenClass
             Next
             f.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            If f IsNot Nothing Then f.Close()
         End Try
 
     End Sub
@@ -103,6 +106,7 @@ Public Class DatenClass
             MessageBox.Show("Speichern unter: " & SaveFileDialog1.FileName)
         Else
             MessageBox.Show("Abbruch")
+            Exit Sub
         End If
 
         Dim f As IO.StreamWriter
@@ -123,7 +127,9 @@ Public Class DatenClass
             Next
             f.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            If f IsNot Nothing Then f.Close()
         End Try
 
     End Sub
@@ -270,6 +276,7 @@ Public Class DatenClass
             MessageBox.Show("Speichern unter: " & SaveFileDialog1.FileName)
         Else
             MessageBox.Show("Abbruch")
+            Exit Sub
         End If
 
         Dim f As IO.StreamWriter
@@ -290,7 +297,9 @@ Public Class DatenClass
             Next
             f.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            If f IsNot Nothing Then f.Close()
         End Try
 
     End Sub
@@ -308,6 +317,7 @@ Public Class DatenClass
             MessageBox.Show("Speichern unter: " & SaveFileDialog1.FileName)
         Else
             MessageBox.Show("Abbruch")
+            Exit Sub
         End If
 
         Dim f As IO.StreamWriter
@@ -328,7 +338,9 @@ Public Class DatenClass
             Next
             f.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            If f IsNot Nothing Then f.Close()
         End Try
 
     End Sub

@@ -210,6 +210,17 @@ Public Class DatenTests
         Dim eine As String = NeueDatei()
         Ausfuehren(Sub() datei.Text1Speichern({7.5, 8}), eine)
         Assert.Equal({"7.5", "8"}, File.ReadAllLines(eine).Select(Function(z) z.Replace(",", ".")))
+        ' A failed write is reported after "Speichern unter" and keeps the rows written before it;
+        ' Cancel writes nothing and says only "Abbruch".
+        Dim kurz As String = NeueDatei(), kurz3 As String = NeueDatei()
+        Ausfuehren(Sub() datei.Text2Speichern({1, 2, 3}, {4, 5}), kurz)
+        Assert.Equal(2, Meldungen.Count)
+        Assert.Equal({"1 4", "2 5"}, File.ReadAllLines(kurz))
+        Ausfuehren(Sub() datei.Text3Speichern({1, 2}, {3, 4}, {5}), kurz3)
+        Assert.Equal(2, Meldungen.Count)
+        Assert.Equal({"1 3 5"}, File.ReadAllLines(kurz3))
+        Ausfuehren(Sub() datei.TextSpeichern({"a"}))
+        Assert.Equal({"Abbruch"}, Meldungen)
         Dim zeichen As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
         Dim x() As Double = Nothing, y() As Double = Nothing
         datei.Text2Öffnen(NeueDatei("1,5;2,5" & vbLf & "3.5  -4.25" & vbCrLf & "5;6"), x, y, zeichen)
