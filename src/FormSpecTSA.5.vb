@@ -147,13 +147,13 @@ Partial Public Class FormSpecTSA
     Private Sub cmdRange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRange.Click
         'Definition des Bereichs für die Datenanalyse
         Dim ivon, ibis As Double
-        ' If either box does not convert, only a message is shown and the search below still runs
-        ' with that bound at 0.
+        ' If either box does not convert, a message is shown and the range stays as it was.
         Try
             ivon = txtRangefrom.Text
             ibis = txtRangeto.Text
         Catch ex As Exception
             MessageBox.Show("no range fixed")
+            Exit Sub
         End Try
 
         Try

@@ -82,6 +82,11 @@ Public Class ProgrammTests
         Klick(f.cmdReset)
         Assert.Equal("60", f.txtNumberData.Text)
         Assert.Equal(60, Punkte(f.ChartTimeSerie, "Series1").Count)
+        ' An end that does not convert is reported and leaves the range as it was.
+        f.txtRangeto.Text = ""
+        Klick(f.cmdRange)
+        Assert.Equal({"no range fixed"}, Meldungen)
+        Assert.Equal(60, Punkte(f.ChartTimeSerie, "Series1").Count)
         ' Reset, and a file opened after a range, give the X axis back its automatic end.
         Assert.True(Double.IsNaN(f.ChartTimeSerie.ChartAreas("ChartArea1").AxisX.Maximum))
         f.txtRangeto.Text = Convert.ToString(jd(30))
