@@ -289,7 +289,7 @@ Partial Public Class FormSpecTSA
     Private Sub cmdStopSinusMC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStopSinusMC.Click
         If AufgabeSinus IsNot Nothing Then AufgabeSinus.Abort()
         ' An aborted worker never reaches its own cursor reset, because the abort is raised again
-        ' after its empty Catch, so the cursor and progress bar are reset here.
+        ' after its Catch, so the cursor and progress bar are reset here.
         Cursor = Cursors.Default
         ToolStripProgressBar1.Value = 0
     End Sub
@@ -365,7 +365,13 @@ Partial Public Class FormSpecTSA
                 txtSinusFehlerGamma.Text = Math.Round(Stat.Standabw(UGamma), 6)
                 ToolStripProgressBar1.Value = 0
             End Sub)
-        Catch
+        Catch ex As ThreadAbortException
+            ' Stop's abort needs no message; any other failure ends the run with one.
+        Catch ex As Exception
+            Invoke(Sub()
+                ToolStripProgressBar1.Value = 0
+                MessageBox.Show(ex.Message)
+            End Sub)
         End Try
         Invoke(Sub() Cursor = Cursors.Default)
     End Sub
@@ -446,7 +452,12 @@ Partial Public Class FormSpecTSA
                 ToolStripProgressBar1.Value = 0
             End Sub)
 
-        Catch
+        Catch ex As ThreadAbortException
+        Catch ex As Exception
+            Invoke(Sub()
+                ToolStripProgressBar1.Value = 0
+                MessageBox.Show(ex.Message)
+            End Sub)
         End Try
         Invoke(Sub() Cursor = Cursors.Default)
     End Sub

@@ -248,6 +248,10 @@ Public Class ProgrammTests
         For Each box As TextBox In {f.txtSinusFehlerPeriod, f.txtSinusFehlerAmplitude, f.txtSinusFehlerT0, f.txtSinusFehlerGamma}
             Assert.InRange(Zahl(box), 0.000001, 2)
         Next
+        ' A loop count that is no number ends the run with a message.
+        f.txtSinusMCLoop.Text = "x"
+        Klick(f.cmdRunSinusMC)
+        Warten(Function() Meldungen.Count > 0, 10)
     End Sub
 
     <Fact>
@@ -354,6 +358,9 @@ Public Class ProgrammTests
         For Each box As TextBox In {f.txtBinaryFehlerPeriod, f.txtBinaryFehlerAmplitude, f.txtBinaryFehlerE, f.txtBinaryFehlerOmega, f.txtBinaryFehlerT0, f.txtBinaryFehlerGamma}
             Assert.InRange(Zahl(box), 0.0000001, 90)
         Next
+        f.txtBinaryMCLoop.Text = "x"
+        Klick(f.cmdRunBinaryMC)
+        Warten(Function() Meldungen.Count > 0, 10)
     End Sub
 
     <Fact>
