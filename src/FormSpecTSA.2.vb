@@ -318,7 +318,8 @@ Partial Public Class FormSpecTSA
     ''' </summary>
     Private Sub cmdRunPDM_Click(sender As Object, e As EventArgs) Handles cmdRunPDM.Click
 
-        'Neuerstellung Thread
+        'Neuerstellung Thread, nur wenn kein Lauf mehr geht
+        If Aufgabe IsNot Nothing AndAlso Aufgabe.IsAlive Then Exit Sub
         Aufgabe = New Thread(AddressOf PDM)
 
         'Aufgabe starten

@@ -281,7 +281,9 @@ Partial Public Class FormSpecTSA
 
     Private Sub cmdRunSinusMC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRunSinusMC.Click
         ' Each click starts a new thread that reads the text boxes and moves the progress bar
-        ' through Invoke, since only the thread that made the controls may change them.
+        ' through Invoke, since only the thread that made the controls may change them. While a
+        ' run is going, a click starts no second one.
+        If AufgabeSinus IsNot Nothing AndAlso AufgabeSinus.IsAlive Then Exit Sub
         AufgabeSinus = New Thread(AddressOf SinusFehler)
         AufgabeSinus.Start()
     End Sub
@@ -377,6 +379,7 @@ Partial Public Class FormSpecTSA
     End Sub
 
     Private Sub cmdRunBinaryMC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRunBinaryMC.Click
+        If AufgabeBinary IsNot Nothing AndAlso AufgabeBinary.IsAlive Then Exit Sub
         AufgabeBinary = New Thread(AddressOf BinaryFehler)
         AufgabeBinary.Start()
     End Sub
