@@ -594,6 +594,10 @@ Partial Public Class FormSpecTSA
                 ySin(i) = p(1) * Math.Sin((((2 * Math.PI) / p(0)) * (xSin(i) - p(2)))) + p(3)
             Next i
 
+            ' A negative amplitude gives the same curve as its absolute value half a period later, so
+            ' T0 moves with it and the values shown describe the fitted curve.
+            If p(1) < 0 Then p(1) = -p(1) : p(2) = p(2) + p(0) / 2
+
             'Ausgabe der berechneten Parameter
             txtSinusAmplitude.Text = Mat.Betrag(Math.Round(p(1), 5))
             txtSinusPeriod.Text = Math.Round(p(0), 7)

@@ -315,6 +315,9 @@ Partial Public Class FormSpecTSA
 
             'ausgeben
             '----------------------------------
+            ' As in the first fit: a negative amplitude is shown as its absolute value with T0 half
+            ' a period later, which is the same curve.
+            If param(1) < 0 Then param(1) = -param(1) : param(2) = param(2) + param(0) / 2
             txtSinusAmplitude.Text = Mat.Betrag(Round(param(1), 5))
             txtSinusPeriod.Text = Round(param(0), 7)
             txtSinusT0.Text = Round(param(2) + JD(0), 5)

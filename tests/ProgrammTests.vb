@@ -219,6 +219,7 @@ Public Class ProgrammTests
         Klick(f.cmdSaveSinusData, ziel)
         Dim residuen As DataVisualization.Charting.DataPointCollection = Punkte(f.ChartSinusfit, "Series4")
         Assert.Equal(residuen.Select(Function(p) p.XValue & " " & p.YValues(0)), File.ReadAllLines(ziel))
+        NegativeAmplitudeZeigtT0DerPositiven(f, f.cmdSinusfit)
     End Sub
 
     <Fact>
@@ -234,6 +235,7 @@ Public Class ProgrammTests
         Assert.Empty(Meldungen)
         Assert.InRange(Zahl(f.TxtSinusRMS), 0.3, vorher / 2)
         Assert.InRange(Zahl(f.txtSinusPeriod), 5.25, 5.35)
+        NegativeAmplitudeZeigtT0DerPositiven(f, f.Button5)
     End Sub
 
     <Fact>
@@ -455,6 +457,16 @@ Public Class ProgrammTests
         Klick(f.cmdKepler)
         Return f
     End Function
+
+    ''' <summary>Starts the sine fit half a period off, where it ends on a negative amplitude: T0 is
+    ''' shown for the positive amplitude shown, a whole number of periods from the last fit.</summary>
+    Private Shared Sub NegativeAmplitudeZeigtT0DerPositiven(f As FormSpecTSA, fit As Button)
+        Dim t0 As Double = Zahl(f.txtSinusT0), periode As Double = Zahl(f.txtSinusPeriod)
+        f.txtSinusT0.Text = Convert.ToString(t0 + periode / 2)
+        Klick(fit)
+        Dim versatz As Double = (Zahl(f.txtSinusT0) - t0) / periode
+        Assert.InRange(versatz - Math.Round(versatz), -0.02, 0.02)
+    End Sub
 
     ''' <summary>Starts a long run, stops it, and checks that it makes no more progress and leaves no result.</summary>
     Private Shared Sub StopHaeltLaufAn(f As FormSpecTSA, start As Button, halt As Button, ergebnis As TextBox)
