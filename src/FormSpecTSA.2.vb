@@ -395,6 +395,7 @@ Partial Public Class FormSpecTSA
             ElseIf RadioButton2.Checked And Not RadioButtonNoTrend.Checked Then
                 VarianzT = RVT
             ElseIf RadioButton2.Checked And RadioButtonNoTrend.Checked Then
+                Invoke(Sub() Me.Cursor = Cursors.Default)
                 Invoke(Sub() MessageBox.Show("no long-term removed data")) : Exit Sub
             End If
 
@@ -522,6 +523,7 @@ Partial Public Class FormSpecTSA
             End Sub)
 
         Catch ex As Exception
+            BeginInvoke(Sub() Me.Cursor = Cursors.Default)
             BeginInvoke(Sub() MessageBox.Show(ex.Message))
         End Try
     End Sub
@@ -658,6 +660,7 @@ Partial Public Class FormSpecTSA
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message)
         End Try
 

@@ -377,6 +377,7 @@ Partial Public Class FormSpecTSA
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message)
 
         End Try
@@ -670,6 +671,7 @@ Partial Public Class FormSpecTSA
 
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message)
 
         End Try
