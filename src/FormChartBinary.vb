@@ -47,7 +47,7 @@ Public Class FormChartBinary
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         ' The measurements run from index 0 to L2, while the curve always has 501 samples (0 to
         ' 500) covering two phases.
-        Dim L2 As Integer = FormSpecTSA.L * 2
+        Dim L2 As Integer = FormSpecTSA.L * 2 + 1
         Dim yPhkepminIndex, yPhkepmaxIndex, PhkepminIndex, PhkepmaxIndex, PhkepmittelwertIndex, yPhkepmittelwertIndex As Integer
         Dim PhKep2(1, L2) As Double
         Dim xPhKep2(500) As Double

@@ -74,9 +74,9 @@ Public Class FormChartSinus
     '-                                                                                                                                      -
     '----------------------------------------------------------------------------------------------------------------------------------------
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        ' a is L * 2, and PhSin must hold columns 0..a, with phase in row 0 and value in row 1.
+        ' a is L * 2 + 1, and PhSin must hold columns 0..a, with phase in row 0 and value in row 1.
         ' Every loop over the points depends on that bound.
-        Dim a As Integer = FormSpecTSA.L * 2
+        Dim a As Integer = FormSpecTSA.L * 2 + 1
         Dim iminindex, imaxindex, imin, imax, kmin, kmax, no, nominindex As Integer
         Dim yPhas_Sinus(1, a) As Double
         Dim xPhas_Sinus(500), y2Phas_Sinus(500), yFalt(500) As Double

@@ -382,7 +382,7 @@ Partial Public Class FormSpecTSA
             'Datenspeicher initialisieren
             Dim yfk(nPer), VarianzRV, StreuU, PdS, Varianz, VarianzT(nPer), xfk(nPer), Bin(L), y2(L), BinVarianz(NumberTotalBins - 1), Anzahl(NumberTotalBins - 1) As Double
             Dim j, Lx, m As Integer
-            ReDim fk(1, nPer), PhaseDaten(2, 2 * L)
+            ReDim fk(1, nPer), PhaseDaten(2, 2 * L + 1)
 
             VarianzRV = Stat.Varianz(RV)
 
@@ -415,9 +415,9 @@ Partial Public Class FormSpecTSA
                     PhaseDaten(2, PhaseNumber) = Ph(2, PhaseNumber)
                     ' A copy of every point is shifted by one in phase, so the plot shows two
                     ' cycles from 0 to 2.
-                    PhaseDaten(0, PhaseNumber + L) = Ph(0, PhaseNumber) + 1
-                    PhaseDaten(1, PhaseNumber + L) = Ph(1, PhaseNumber)
-                    PhaseDaten(2, PhaseNumber + L) = Ph(2, PhaseNumber)
+                    PhaseDaten(0, PhaseNumber + L + 1) = Ph(0, PhaseNumber) + 1
+                    PhaseDaten(1, PhaseNumber + L + 1) = Ph(1, PhaseNumber)
+                    PhaseDaten(2, PhaseNumber + L + 1) = Ph(2, PhaseNumber)
                 Next PhaseNumber
 
                 'Bin-Zählung über alle NumberBins*NumberCovers
@@ -495,8 +495,8 @@ Partial Public Class FormSpecTSA
                 For PhaseNumber = 0 To L
                     PhaseDaten(0, PhaseNumber) = Ph1(0, PhaseNumber)
                     PhaseDaten(1, PhaseNumber) = Ph1(1, PhaseNumber)
-                    PhaseDaten(0, PhaseNumber + L) = Ph1(0, PhaseNumber) + 1
-                    PhaseDaten(1, PhaseNumber + L) = Ph1(1, PhaseNumber)
+                    PhaseDaten(0, PhaseNumber + L + 1) = Ph1(0, PhaseNumber) + 1
+                    PhaseDaten(1, PhaseNumber + L + 1) = Ph1(1, PhaseNumber)
                 Next PhaseNumber
                 txtSinusPeriod.Text = Math.Round(TIntervallMin, 5)
                 txtKeplerPeriode.Text = Math.Round(TIntervallMin, 5)
@@ -505,7 +505,7 @@ Partial Public Class FormSpecTSA
                 Dim ii As Integer
 
                 ChartPDM.Series("Series1").Points.Clear()
-                For ii = 0 To 2 * L
+                For ii = 0 To 2 * L + 1
                     ChartPDM.Series("Series1").Points.AddXY(PhaseDaten(0, ii), PhaseDaten(1, ii))
                 Next ii
 
@@ -537,7 +537,7 @@ Partial Public Class FormSpecTSA
         Try
             'Sinusfit Eingabeparameter
             Dim Zeit(), RV0(), p(), Ph(,) As Double
-            ReDim Zeit(L), RV0(L), p(3), Ph(2, L), RVSin(L), ResSin(L), PhSin(1, 2 * L), yRMS(L)
+            ReDim Zeit(L), RV0(L), p(3), Ph(2, L), RVSin(L), ResSin(L), PhSin(1, 2 * L + 1), yRMS(L)
             FormChartSinus.rbsinus1.Checked = True
 
             If RadioButtonSinusOhne.Checked And RadioButtonNoTrend.Checked Then
@@ -639,11 +639,11 @@ Partial Public Class FormSpecTSA
             For i = 0 To L
                 PhSin(0, i) = Ph(0, i)
                 PhSin(1, i) = Ph(1, i)
-                PhSin(0, i + L) = Ph(0, i) + 1
-                PhSin(1, i + L) = Ph(1, i)
+                PhSin(0, i + L + 1) = Ph(0, i) + 1
+                PhSin(1, i + L + 1) = Ph(1, i)
             Next i
 
-            For i = 0 To 2 * L
+            For i = 0 To 2 * L + 1
                 ChartSinusfit.Series("Series3").Points.AddXY(PhSin(0, i), PhSin(1, i))
             Next i
 

@@ -28,9 +28,9 @@ Partial Public Class FormSpecTSA
         Try
             'Variables
             Dim phase, anomaly, w, pg(), Py(), rom(,) As Double
-            ' PhKep gets 2 * L + 1 columns so it can hold each phase point twice. xKep, yKep,
+            ' PhKep gets 2 * L + 2 columns so it can hold each phase point twice. xKep, yKep,
             ' xPhKep and yPhkep are not resized here and must already reach indexes 1000 and 500.
-            ReDim pg(L), Py(5), rom(2, L), RVKep(L), PhKep(1, 2 * L), ResKep(L), y(L)
+            ReDim pg(L), Py(5), rom(2, L), RVKep(L), PhKep(1, 2 * L + 1), ResKep(L), y(L)
             FormChartBinary.rbbinary1.Checked = True
 
             ' This check runs before the wait cursor is set, so leaving here needs no cursor
@@ -145,10 +145,10 @@ Partial Public Class FormSpecTSA
             For i As Integer = 0 To L
                 PhKep(0, i) = rom(0, i)
                 PhKep(1, i) = rom(1, i)
-                PhKep(0, i + L) = rom(0, i) + 1
-                PhKep(1, i + L) = rom(1, i)
+                PhKep(0, i + L + 1) = rom(0, i) + 1
+                PhKep(1, i + L + 1) = rom(1, i)
             Next i
-            For i As Integer = 0 To 2 * L
+            For i As Integer = 0 To 2 * L + 1
                 ChartBinary.Series("Series3").Points.AddXY(PhKep(0, i), PhKep(1, i))
             Next i
 
@@ -376,7 +376,7 @@ Partial Public Class FormSpecTSA
                     .ChartGrafik.ChartAreas("ChartArea1").AxisY.Maximum = ChartSinusfit.ChartAreas("ChartArea2").AxisY.Maximum
 
                     ' Chart Sinusfit
-                    For i As Integer = 0 To 2 * L
+                    For i As Integer = 0 To 2 * L + 1
                         .ChartGrafik.Series("Series1").Points.AddXY(PhSin(0, i), PhSin(1, i))
                     Next i
 

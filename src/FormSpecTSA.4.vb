@@ -91,9 +91,9 @@ Partial Public Class FormSpecTSA
                 FormChartBinary.ChartGrafik.ChartAreas("ChartArea1").AxisX.Maximum = 2
                 FormChartBinary.ChartGrafik.ChartAreas("ChartArea1").AxisY.Minimum = ChartBinary.ChartAreas("ChartArea2").AxisY.Minimum
                 FormChartBinary.ChartGrafik.ChartAreas("ChartArea1").AxisY.Maximum = ChartBinary.ChartAreas("ChartArea2").AxisY.Maximum
-                ' PhKep holds 2L + 1 points. The first half are phases 0..1 and the second half
+                ' PhKep holds 2L + 2 points. The first half are phases 0..1 and the second half
                 ' are the same values shifted by +1, so the 0..2 axis shows two cycles.
-                For i As Integer = 0 To 2 * L
+                For i As Integer = 0 To 2 * L + 1
                     FormChartBinary.ChartGrafik.Series("Series1").Points.AddXY(PhKep(0, i), PhKep(1, i))
                 Next
 
@@ -244,7 +244,7 @@ Partial Public Class FormSpecTSA
             Dim ph(2, L) As Double          'Phasenzwischenspeicher
             ReDim RVSin(L)                 'benötigte Größe der Schwerpunktsgeschwindigkeit ( länge Zeitlageskala)
             ReDim ResSin(L)                'Länge Residuenskala
-            ReDim PhSin(1, 2 * L)          'Phasenfunktion und Zeitachse
+            ReDim PhSin(1, 2 * L + 1)      'Phasenfunktion und Zeitachse
             ReDim xSinRes(1000)             'x,y Achse für Plot des OC Diagramm, 1000 Punkte Lage von y-Wert
             ReDim ySinRes(1000)             'y-Werte im Residuenplot
 
@@ -356,11 +356,11 @@ Partial Public Class FormSpecTSA
             For i As Integer = 0 To L                   'Phasendiagramm arrayvariable
                 PhSin(0, i) = ph(0, i)
                 PhSin(1, i) = ph(1, i)
-                PhSin(0, i + L) = ph(0, i) + 1
-                PhSin(1, i + L) = ph(1, i)
+                PhSin(0, i + L + 1) = ph(0, i) + 1
+                PhSin(1, i + L + 1) = ph(1, i)
 
             Next
-            For i As Integer = 0 To 2 * L                       'Diagramm 3
+            For i As Integer = 0 To 2 * L + 1                   'Diagramm 3
                 ChartSinusfit.Series("Series3").Points.AddXY(PhSin(0, i), PhSin(1, i))
             Next
 
@@ -495,7 +495,7 @@ Partial Public Class FormSpecTSA
             Dim param(5) As Double          'Keplersche Parameter = [Periode, Amplitude, exzentrizität, argument of periastron(radiant), T0 - Julia Date, Schwerpunktsgeschwindigkeit]
             Dim ph(2, L) As Double          'Phasenzwischenspeicher
             ReDim RVKep(L)                  'benötigte Größe der Schwerpunktsgeschwindigkeit (bereits eingelesen länge Zeitlageskala)
-            ReDim PhKep(1, 2 * L)          'Phasenfunktion und Zeitachse
+            ReDim PhKep(1, 2 * L + 1)      'Phasenfunktion und Zeitachse
             ReDim xKepRes(1000)             'x,y Achse für Plot des OC Diagramm, 1000 Punkte Lage von y-Wert
             ReDim yKepRes(1000)
             ReDim ResKep(L)                 'Residuen Fit
@@ -620,10 +620,10 @@ Partial Public Class FormSpecTSA
                 PhKep(0, i) = ph(0, i)
                 PhKep(1, i) = ph(1, i)
 
-                PhKep(0, i + L) = ph(0, i) + 1
-                PhKep(1, i + L) = ph(1, i)
+                PhKep(0, i + L + 1) = ph(0, i) + 1
+                PhKep(1, i + L + 1) = ph(1, i)
             Next
-            For i As Integer = 0 To 2 * L                       'Diagramm 3
+            For i As Integer = 0 To 2 * L + 1                   'Diagramm 3
                 ChartBinary.Series("Series3").Points.AddXY(PhKep(0, i), PhKep(1, i))
             Next
 

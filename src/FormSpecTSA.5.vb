@@ -78,7 +78,7 @@ Partial Public Class FormSpecTSA
         Dim yy(L) As Double
         Try
             For j As Integer = 0 To L
-                ' Only columns 0 to L are saved, while the phase chart plots 0 to 2L over two
+                ' Only columns 0 to L are saved, while the phase chart plots 0 to 2L + 1 over two
                 ' phase cycles.
                 xx(j) = PhaseDaten(0, j)
                 yy(j) = PhaseDaten(1, j)
@@ -118,8 +118,8 @@ Partial Public Class FormSpecTSA
                 FormChartPDM.ChartGrafik.ChartAreas("ChartArea1").AxisX.Minimum = 0.0
                 FormChartPDM.ChartGrafik.ChartAreas("ChartArea1").AxisX.Maximum = 2.0
                 FormChartPDM.ChartGrafik.Series("Series1").ChartType = SeriesChartType.Point
-                ' PhaseDaten must hold 2L + 1 columns, since phases are plotted over 0 to 2.
-                For j As Integer = 0 To 2 * L
+                ' PhaseDaten must hold 2L + 2 columns, since phases are plotted over 0 to 2.
+                For j As Integer = 0 To 2 * L + 1
                     FormChartPDM.ChartGrafik.Series("Series1").Points.AddXY(PhaseDaten(0, j), PhaseDaten(1, j))
                 Next
             End If

@@ -159,7 +159,7 @@ Public Class ProgrammTests
         Assert.InRange(Zahl(f.txtPDMPeriod), 5.25, 5.35)
         Assert.Equal(f.txtPDMPeriod.Text, f.txtSinusPeriod.Text)
         Assert.Equal(2801, Punkte(f.ChartPDM, "Series2").Count)
-        Assert.Equal(119, Punkte(f.ChartPDM, "Series1").Count)
+        Assert.Equal(120, Punkte(f.ChartPDM, "Series1").Count)
     End Sub
 
     <Fact>
@@ -188,7 +188,7 @@ Public Class ProgrammTests
         Assert.Equal("Period [d]", fenster.ChartGrafik.ChartAreas("ChartArea1").AxisX.Title)
         f.RadioButtonPDMPhase.Checked = True
         Klick(f.cmdOpenPDMChart)
-        Assert.Equal(119, Punkte(fenster.ChartGrafik, "Series1").Count)
+        Assert.Equal(120, Punkte(fenster.ChartGrafik, "Series1").Count)
         Assert.Equal("Phase", fenster.txtxaxis.Text)
         Dim bild As String = NeueDatei()
         Klick(fenster.Button1, bild)
@@ -212,7 +212,7 @@ Public Class ProgrammTests
             Assert.Equal(60, Punkte(f.ChartSinusfit, serie).Count)
         Next
         Assert.Equal(1001, Punkte(f.ChartSinusfit, "Series2").Count)
-        Assert.Equal(119, Punkte(f.ChartSinusfit, "Series3").Count)
+        Assert.Equal(120, Punkte(f.ChartSinusfit, "Series3").Count)
         Assert.Equal(501, Punkte(f.ChartSinusfit, "Series6").Count)
         f.RBSinus2.Checked = True
         Dim ziel As String = NeueDatei()
@@ -286,7 +286,7 @@ Public Class ProgrammTests
 
         f.RadioButton8.Checked = True
         Klick(f.Button3)
-        Assert.Equal(119, Punkte(grafik, "Series1").Count)
+        Assert.Equal(120, Punkte(grafik, "Series1").Count)
         Dim kurve As Double() = Punkte(grafik, "Series2").Select(Function(p) p.YValues(0)).ToArray()
         Assert.Equal(501, kurve.Length)
         fenster.CheckBox1.Checked = True
@@ -296,7 +296,7 @@ Public Class ProgrammTests
         fenster.rbsinus3.Checked = True
         Klick(fenster.Button3)
         Assert.Equal(kurve.Min(), Punkte(grafik, "Series2")(0).YValues(0))
-        Assert.Equal(119, Punkte(grafik, "Series1").Count)
+        Assert.Equal(120, Punkte(grafik, "Series1").Count)
         Assert.All(Punkte(grafik, "Series1"), Sub(p) Assert.InRange(p.XValue, 0, 2))
         fenster.CheckBox1.Checked = False
         Klick(fenster.Button3)
@@ -325,7 +325,7 @@ Public Class ProgrammTests
             Assert.Equal(60, Punkte(f.ChartBinary, serie).Count)
         Next
         Assert.Equal(1001, Punkte(f.ChartBinary, "Series2").Count)
-        Assert.Equal(119, Punkte(f.ChartBinary, "Series3").Count)
+        Assert.Equal(120, Punkte(f.ChartBinary, "Series3").Count)
         Assert.Equal(501, Punkte(f.ChartBinary, "Series6").Count)
         f.RBBinary2.Checked = True
         Dim ziel As String = NeueDatei()
@@ -392,7 +392,7 @@ Public Class ProgrammTests
         fenster.CheckBox1.Checked = True
         fenster.rbbinary2.Checked = True
         Klick(fenster.Button3)
-        Assert.Equal(119, Punkte(grafik, "Series1").Count)
+        Assert.Equal(120, Punkte(grafik, "Series1").Count)
         fenster.rbbinary4.Checked = True
         Klick(fenster.Button3)
         Assert.Equal(kurve.Max(), Punkte(grafik, "Series2")(0).YValues(0))
