@@ -128,7 +128,7 @@ Public Class FormChartBinary
                         yKep2(n - yPhkepmittelwertIndex) = yPhKep2(n)
                     End If
                 Next
-                For m As Integer = 0 To 499
+                For m As Integer = 0 To 500
                     ChartGrafik.Series("Series2").Points.AddXY(xPhKep2(m), yKep2(m))
                 Next
                 For k As Integer = 0 To L2
@@ -196,7 +196,7 @@ Public Class FormChartBinary
                         yKep2(n - yPhkepmaxIndex) = yPhKep2(n)
                     End If
                 Next
-                For m As Integer = 0 To 499
+                For m As Integer = 0 To 500
                     ChartGrafik.Series("Series2").Points.AddXY(xPhKep2(m), yKep2(m))
                 Next
                 For k As Integer = 0 To L2
@@ -229,9 +229,9 @@ Public Class FormChartBinary
         If CheckBox2.Checked = False Then
             ChartGrafik.Series("Series2").Points.Clear()
         End If
-        ' Series2 is not cleared first, so each click with the box checked adds another 1001
-        ' points.
+        ' Series2 is cleared first, so each click with the box checked shows the 1001 points once.
         If CheckBox2.Checked = True Then
+            ChartGrafik.Series("Series2").Points.Clear()
             For n As Integer = 0 To 1000
                 ChartGrafik.Series("Series2").Points.AddXY(FormSpecTSA.xKep(n), FormSpecTSA.yKep(n))
             Next

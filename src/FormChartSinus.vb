@@ -183,7 +183,7 @@ Public Class FormChartSinus
                 End If
             Next
 
-            For i = 0 To 499
+            For i = 0 To 500
                 ChartGrafik.Series("Series2").Points.AddXY(xPhas_Sinus(i), yFalt(i))
             Next
 
@@ -283,7 +283,7 @@ Public Class FormChartSinus
                 End If
             Next
 
-            For i = 0 To 499
+            For i = 0 To 500
                 ChartGrafik.Series("Series2").Points.AddXY(xPhas_Sinus(i), yFalt(i))
             Next
 
@@ -330,7 +330,7 @@ Public Class FormChartSinus
         End If
 
         If CheckBox2.Checked = True Then
-
+            ChartGrafik.Series("Series2").Points.Clear()
             For i = 0 To 1000
                 ' xSin and ySin must hold indexes 0..1000. Each x value is offset by JD(0).
                 ChartGrafik.Series("Series2").Points.AddXY(FormSpecTSA.xSin(i) + FormSpecTSA.JD(0), FormSpecTSA.ySin(i))

@@ -387,8 +387,8 @@ Partial Public Class FormSpecTSA
                     ' Textboxen vorhanden
                     .txtXmin.Text = Convert.ToString(.ChartGrafik.ChartAreas("ChartArea1").AxisX.Minimum)
                     .txtXmax.Text = Convert.ToString(.ChartGrafik.ChartAreas("ChartArea1").AxisX.Maximum)
-                    .txtYmin.Text = Convert.ToString(ChartSinusfit.ChartAreas("ChartArea1").AxisY.Minimum)
-                    .txtYmax.Text = Convert.ToString(ChartSinusfit.ChartAreas("ChartArea1").AxisY.Maximum)
+                    .txtYmin.Text = Convert.ToString(ChartSinusfit.ChartAreas("ChartArea2").AxisY.Minimum)
+                    .txtYmax.Text = Convert.ToString(ChartSinusfit.ChartAreas("ChartArea2").AxisY.Maximum)
 
                 End If
                 .txtxaxis.Text = .ChartGrafik.ChartAreas("ChartArea1").AxisX.Title
