@@ -205,7 +205,7 @@ Partial Public Class FormSpecTSA
             Dim PolyGrad As Integer = Convert.ToInt16(txtOrder.Text)
             If PolyGrad > 20 Then
                 PolyGrad = 20
-                txtOrder.Text = 6
+                txtOrder.Text = PolyGrad
             End If
 
             For i = 0 To L

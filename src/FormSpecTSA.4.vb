@@ -134,13 +134,14 @@ Partial Public Class FormSpecTSA
             ReDim ySinRes(1000 + L)             'resultierendes Sinusmodell
 
             ' Convert.ToInt16 throws for non-numeric text or values outside Int16, which ends in
-            ' the Catch. The cap of 20 is checked first; otherwise the order is limited to L - 1.
-            ' For example, L = 9 (ten points) turns 12 into 8.
+            ' the Catch. The cap of 20 is checked first, then the order is limited to L - 1.
+            ' For example, L = 9 (ten points) turns 12 or 25 into 8.
             Dim order As Integer = Convert.ToInt16(txtOrderSin.Text)            'order muss weiter eingeschränkt werden
             If order > 20 Then                                                  'wenn Input größer als 20
                 order = 20                                                      'order = 20 (um Rechenzeit zu sparen)
                 txtOrderSin.Text = order                                        'order gleich 20 in textbox
-            ElseIf order > L - 1 Then                                           'wenn Input größer als L - 1
+            End If
+            If order > L - 1 Then                                               'wenn Input größer als L - 1
                 order = L - 1                                                   'die höchstmögliche order für diese Anzahl  Datenpunkte
                 txtOrderSin.Text = order                                        'order = L - 1 in textbox
             End If
@@ -399,7 +400,8 @@ Partial Public Class FormSpecTSA
             If order > 20 Then                                                  'wenn Input größer als 20
                 order = 20                                                      'order = 20 (um Rechenzeit zu sparen)
                 txtKepOrder.Text = order                                        'order gleich 20 in textbox
-            ElseIf order > L - 1 Then                                           'wenn Input größer als L - 1
+            End If
+            If order > L - 1 Then                                               'wenn Input größer als L - 1
                 order = L - 1                                                   'die höchstmögliche order für diese Anzahl  Datenpunkte
                 txtKepOrder.Text = order                                        'order = L - 1 in textbox
             End If
