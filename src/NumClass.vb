@@ -479,8 +479,8 @@ Public Class NumClass
             ' Phase of (x - T0) / P times 2π. For example, 2.5 periods gives M = π. Truncate
             ' rounds toward zero, so x < T0 gives M in (-2π, 0].
             M = Math.PI * 2 * ((x - a(4)) / a(0) - Math.Truncate((x - a(4)) / a(0))) 'T0= a(4)
-            E = M + a(2) * Math.Sin(M) / (1 - Math.Sin(M + a(2)) + Math.Sin(M)) 'e= a(2)
             If a(2) < 0 Then a(2) = -a(2)
+            E = M + a(2) * Math.Sin(M) / (1 - Math.Sin(M + a(2)) + Math.Sin(M)) 'e= a(2)
             ' True anomaly from E. This needs e < 1; at e = 1 the square root divides by zero.
             nu = 2 * Math.Atan(Math.Sqrt((1 + a(2)) / (1 - a(2))) * Math.Tan(E / 2)) 'omega= a(3)
             ' Radial velocity K * (cos(ν + ω) + e * cos ω) + γ, with K = a(1) and γ = a(5).
