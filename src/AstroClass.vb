@@ -118,7 +118,7 @@ Public Class AstroClass
 
         ' Fills XSonne, YSonne and ZSonne with the Sun's equatorial position in AU for JD + F
         ' days.
-        Dt = (JD + F - 2415020) / 36525
+        Dt = (JD + F - T0) / JUL
         DtL = (279.69668 + 36000.76892 * Dt + 0.0003025 * Dt ^ 2) Mod 360
         ' Mod keeps the sign of the dividend, so a negative result is moved into 0..360.
         If DtL < 0 Then
@@ -287,7 +287,7 @@ Public Class AstroClass
         ' Mondkoordinaten für Ra und Dec
         ' Berechnet die geozentrischen Mondkoordinaten für beliebige Epoche
 
-        Dt = (JD - 2415020) / 36525 ' Zeit in Jh seit 1900
+        Dt = (JD - T0) / JUL ' Zeit in Jh seit 1900
 
         deps = 23.452294 - Dt * (0.0130125 + Dt * (0.00000164 - Dt * 0.000000503))
         d = 259.183275 - Dt * (1934.142008 + Dt * (0.002078 + Dt * 0.000002))
@@ -326,7 +326,7 @@ Public Class AstroClass
     Public Function HJD(ByVal JD As Double, ByVal Rektaszension As Double, ByVal Deklination As Double) As Double
         Dim Dt, DtL, DtM, DtE, DtC, DtSL, DtS, DtR, deps, c As Double
 
-        Dt = (JD - 2415020) / 36525 ' Zeit in Jh seit 1900
+        Dt = (JD - T0) / JUL ' Zeit in Jh seit 1900
 
         DtL = (279.69668 + 36000.76892 * Dt + 0.0003025 * Dt * Dt) Mod 360 ' mittlere Länge Sonne 
         If DtL < 0 Then
