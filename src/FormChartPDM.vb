@@ -14,7 +14,7 @@ Public Class FormChartPDM
 
     End Sub
 
-    Private Sub cmdAxis_Click_1(sender As System.Object, e As System.EventArgs) Handles cmdAxis.Click
+    Private Sub cmdAxis_Click(sender As System.Object, e As System.EventArgs) Handles cmdAxis.Click
         ' "ChartArea1" must match the name set in the designer, or the lookup throws.
         Me.ChartGrafik.ChartAreas("ChartArea1").AxisX.Title = txtxaxis.Text
         Me.ChartGrafik.ChartAreas("ChartArea1").AxisY.Title = txtyaxis.Text

@@ -205,7 +205,7 @@ Partial Public Class FormSpecTSA
 
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveSinusData.Click
+    Private Sub cmdSaveSinusData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveSinusData.Click
         Try
             If RBSinus1.Checked Then
                 Datei.Text2Speichern(JD, RVSin)
@@ -239,7 +239,7 @@ Partial Public Class FormSpecTSA
         End Try
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveBinaryData.Click
+    Private Sub cmdSaveBinaryData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveBinaryData.Click
         Try
             If RBBinary1.Checked Then
                 Datei.Text2Speichern(JD, RVKep)
