@@ -282,9 +282,6 @@ Partial Public Class FormSpecTSA
                 x(i) = JD(i) - JD(0)
             Next
 
-            'leicht berichtigte RV
-            Dim yfit() As Double = RVRedSin
-
             'LM
             Num.LM("Sinus", x, RVRedSin, param)
 
@@ -516,15 +513,13 @@ Partial Public Class FormSpecTSA
 
             TabControl2.SelectedIndex = 3
 
-            TabControl2.SelectedIndex = 3
-
             param(0) = txtKeplerPeriode.Text
             param(1) = txtKeplerAmplitude.Text
             param(2) = txtKeplerExcentrizität.Text
             ' The omega text is in degrees. param(3) is kept in radians and converted back with
             ' 180/π when written out.
             param(3) = Mat.Rad(txtKeplerOmega.Text)
-            param(4) = (txtKeplerT0.Text)
+            param(4) = txtKeplerT0.Text
             param(5) = txtKeplerGamma.Text
 
             txtBinaryFehlerPeriod.Text = " "
@@ -581,12 +576,6 @@ Partial Public Class FormSpecTSA
 
                 yKep(i) = param(1) * (Cos(f + param(3)) + param(2) * Cos(param(3))) + param(5)              'RV-Fit
             Next
-
-            If RadioButton2Binary.Checked Then
-                For i As Integer = 0 To 1000
-                    yKep(i) = yKep(i)
-                Next
-            End If
 
             'ausgeben
             '----------------------------------

@@ -1,4 +1,3 @@
-Imports SpecTSA_2._0.Consts
 Imports System.Math
 Imports System.Windows.Forms.DataVisualization.Charting
 Partial Public Class FormSpecTSA
@@ -106,12 +105,6 @@ Partial Public Class FormSpecTSA
                 yKep(i) = Py(1) * (Cos(w + Py(3)) + Py(2) * Cos(Py(3))) + Py(5)
             Next i
 
-            'hinzugefügt 15.07.2013 für binäre full resolution 
-            If RadioButton2Binary.Checked Then
-                For i As Integer = 0 To 1000
-                    yKep(i) = yKep(i)
-                Next
-            End If
             With ChartBinary
                 ' Löschen der Charts
                 .Series("Series1").Points.Clear()

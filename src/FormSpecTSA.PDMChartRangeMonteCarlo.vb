@@ -414,7 +414,6 @@ Partial Public Class FormSpecTSA
 
             Invoke(Sub() ToolStripProgressBar1.Step = 1)
             Invoke(Sub() ToolStripProgressBar1.Maximum = iend)
-            y = y 'Durchgangsvariable
 
             Dim TPsim(5, iend) As Double
 

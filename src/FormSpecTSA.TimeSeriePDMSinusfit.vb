@@ -200,7 +200,7 @@ Partial Public Class FormSpecTSA
             Dim i As Integer
 
             'Überprüfen der Werte
-            ReDim JDT(L), RVT0(1000 + L), TrendKurve(1000 + L), k(0), RVT(L), RVT(L)
+            ReDim JDT(L), RVT0(1000 + L), TrendKurve(1000 + L), k(0), RVT(L)
             ' Text that is not an integer throws here, and the Catch below reports it.
             Dim PolyGrad As Integer = Convert.ToInt16(txtOrder.Text)
             If PolyGrad > 20 Then

@@ -514,7 +514,6 @@ Public Class NumClass
             dY = y(i) - f(i)
             diff += dY ^ 2
         Next
-        f = f
         iteration = 0
 
         Do
@@ -859,7 +858,6 @@ Public Class NumClass
 
             x(index(i)) = rs / A(i, i)
         Next
-        x = x
         For i = 1 To n
             x(i - 1) = x(i)
         Next
