@@ -25,9 +25,7 @@ Public Class DatenClass
         OpenFileDialog1.Title = "Datei zum Öffnen auswählen"
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
 
-            Dim SaveDateiname As String
-            SaveDateiname = OpenFileDialog1.FileName
-            dateiöffnen = SaveDateiname
+            dateiöffnen = OpenFileDialog1.FileName
         Else
             MessageBox.Show("Abbruch")
         End If

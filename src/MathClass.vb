@@ -148,10 +148,8 @@ Public Class MathClass
     End Sub
     Function LinRandom(ByVal min As Double, ByVal max As Double) As Double
         Randomize()
-        Dim temp As Double
         ' For whole-number bounds this gives min..max inclusive, e.g. 1..6.
-        temp = Int(min + (max - min + 1) * Rnd())
-        LinRandom = temp
+        LinRandom = Int(min + (max - min + 1) * Rnd())
     End Function
     Function rnd_gauss(ByVal sig As Double, ByVal RMS As Double) As Double 'RMS = Mittelwert
         Dim x As Double
