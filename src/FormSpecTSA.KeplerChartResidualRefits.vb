@@ -188,7 +188,6 @@ Partial Public Class FormSpecTSA
                 Next
 
             ElseIf RadioButton3sin.Checked Then             'Smoothing Spline
-                Dim xfit(L) As Double
                 Dim weights(L) As Double
                 Dim u As Double
                 For i As Integer = 0 To L
@@ -240,7 +239,6 @@ Partial Public Class FormSpecTSA
             'VAR---------------------------------------------------------------------------
 
             Dim x(L) As Double              'Zeitskala mit Anfangswert = 0
-            Dim x2(L) As Double
             Dim param(3) As Double          'Sinus-Parameter = [Periode,Amplitude,Phase shift,gamma]
             Dim ph(2, L) As Double          'Phasenzwischenspeicher
             ReDim RVSin(L)                 'benötigte Größe der Schwerpunktsgeschwindigkeit ( länge Zeitlageskala)
@@ -436,7 +434,6 @@ Partial Public Class FormSpecTSA
                 Next
 
             ElseIf RadioButtonKepSpline.Checked Then             'Smoothing Spline
-                Dim xfit(L) As Double
                 Dim weights(L) As Double
                 Dim u As Double
                 For i As Integer = 0 To L

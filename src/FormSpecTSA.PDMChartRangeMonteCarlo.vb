@@ -415,8 +415,6 @@ Partial Public Class FormSpecTSA
             Invoke(Sub() ToolStripProgressBar1.Step = 1)
             Invoke(Sub() ToolStripProgressBar1.Maximum = iend)
 
-            Dim TPsim(5, iend) As Double
-
             '!!!!!!!!!!!!!!!!!!!!!begin monte carlo simulation!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!
             For j As Integer = 0 To iend    'Anzahl der Schleifendurchläufe
                 Randomize()

@@ -196,7 +196,7 @@ Partial Public Class FormSpecTSA
     Private Sub cmdTrend_Click(sender As Object, e As EventArgs) Handles cmdTrend.Click
         Try
             'Eingabe der Parameter
-            Dim JDT(), RVT0(), TrendKurve(), k(), sig0 As Double
+            Dim JDT(), RVT0(), TrendKurve(), k() As Double
             Dim i As Integer
 
             'Überprüfen der Werte
@@ -250,7 +250,6 @@ Partial Public Class FormSpecTSA
             ElseIf RadioButtonSpline.Checked Then 'Spline mit Glättung
 
                 ChartTimeSerie.Titles.Item("Title2").Visible = True
-                Dim yj, gj(L) As Double
                 Dim Vj(L), Sm As Double
 
                 For i = 0 To L
@@ -356,12 +355,12 @@ Partial Public Class FormSpecTSA
             End Sub)
 
 
-            Dim i, k, PhaseNumber, Peaks, NumberBins, NumberCovers, NumberTotalBins, L1, z1 As Integer
-            Dim TIntervallMin, TIntervallMax, Tschritt, BinSchritt, CoverSchritt, Pd As Double
+            Dim i, PhaseNumber, Peaks, NumberBins, NumberCovers, NumberTotalBins As Integer
+            Dim TIntervallMin, Tschritt, BinSchritt, CoverSchritt, Pd As Double
             Invoke(Sub() TabControl2.SelectedIndex = 1)
 
             'PDM parameter
-            Dim Rang(1), TIntervall(1) As Double
+            Dim TIntervall(1) As Double
             Dim Ph(2, L) As Double
 
             NumberBins = txtBins.Text
@@ -380,7 +379,7 @@ Partial Public Class FormSpecTSA
             nPer = Math.Truncate((Tmax - Tmin) / Tschritt)
 
             'Datenspeicher initialisieren
-            Dim yfk(nPer), VarianzRV, StreuU, PdS, Varianz, VarianzT(nPer), xfk(nPer), Bin(L), y2(L), BinVarianz(NumberTotalBins - 1), Anzahl(NumberTotalBins - 1) As Double
+            Dim yfk(nPer), VarianzRV, StreuU, PdS, Varianz, VarianzT(nPer), xfk(nPer), Bin(L), BinVarianz(NumberTotalBins - 1), Anzahl(NumberTotalBins - 1) As Double
             Dim j, Lx, m As Integer
             ReDim fk(1, nPer), PhaseDaten(2, 2 * L + 1)
 
@@ -569,7 +568,7 @@ Partial Public Class FormSpecTSA
             End If
 
             'Sinusfit LevenbergMarquardt
-            Dim i, j, j0, j1 As Integer
+            Dim i As Integer
 
             For i = 0 To L
                 Zeit(i) = JD(i) - JD(0)
